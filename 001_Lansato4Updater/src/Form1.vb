@@ -1,0 +1,110 @@
+Imports System.Net
+Imports System.IO
+Imports System.ComponentModel
+Imports ICSharpCode.SharpZipLib.Zip
+
+
+Public Class Form1
+
+    Public WithEvents DownloadClient As New WebClient
+    Public xp As Boolean
+    Public Etape As Integer = 1
+
+    Private Declare Function GetSystemDirectory Lib "kernel32" Alias "GetSystemDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Long) As Long
+
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim verfile As String = FileVersionInfo.GetVersionInfo(Application.StartupPath & "\Lansato 5.exe").FileVersion
+        verinst.Text = verfile
+
+
+        Dim WC As New WebClient
+
+        verdispo.Text = WC.DownloadString("http://support.exemplar.example/upd/lansato5")
+        If (verdispo.Text) <> "" Then
+
+            If verdispo.Text > verinst.text Then
+                Status.text = "Vous pouvez installer la mise à jour..."
+            ElseIf verdispo.Text = verinst.text Then
+                Status.text = "Priletra est à jour!"
+                If IsRunning("priletra_inst_fr") Then Application.Exit()
+            ElseIf verdispo.text < verinst.text Then
+                Status.text = "Votre version est supérieure... Vous semblez jouir de certains privilèges!"
+            End If
+        Else
+            Status.Text = "Problème critique / Pas d'internet..."
+            install.Enabled = False
+            If IsRunning("priletra_inst_fr") Then Application.Exit()
+        End If
+    End Sub
+
+    Private Sub install_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles install.Click
+        If IsRunning("Lansato 6") = True Then
+            MsgBox("Vous devez d'abord fermer Priletra")
+        Else
+            Quit.Enabled = False
+            install.enabled = False
+            File.Delete(Application.StartupPath & "\update.zip")
+            Dim DownloadFile As New Uri("http://support.exemplar.example/upd/lansato5/update.zip")
+            DownloadClient.DownloadFileAsync(DownloadFile, Application.StartupPath & "\update.zip")
+        End If
+    End Sub
+
+#Region "Download"
+
+
+    Private Sub ProgressChanged(ByVal sender As Object, ByVal e As DownloadProgressChangedEventArgs) Handles DownloadClient.DownloadProgressChanged
+        If Etape = 1 Then
+            Progress.Value = e.ProgressPercentage / 2
+            Status.Text = "Téléchargement... " & Math.Round(e.ProgressPercentage / 2) & "%"
+        ElseIf Etape = 2 Then
+            Progress.Value = e.ProgressPercentage / 2 + 50
+            Status.Text = "Téléchargement... " & Math.Round(e.ProgressPercentage / 2 + 50) & "%"
+        End If
+    End Sub
+
+
+    Private Sub ProgressFinished(ByVal sender As Object, ByVal e As AsyncCompletedEventArgs) Handles DownloadClient.DownloadFileCompleted
+        If Etape = 1 Then
+            Status.Text = "Téléchargement Priletra terminé"
+            ' extraction de Update.ZIP
+            Dim FastZip As New FastZip
+            FastZip.ExtractZip(Application.StartupPath & "\\update.zip", Application.StartupPath, "")
+            File.Delete(Application.StartupPath & "\update.zip")
+
+            ' ActiveX
+            Quit.Enabled = False
+            install.enabled = False
+            File.Delete(Application.StartupPath & "\activex.zip")
+            Dim DownloadFile As New Uri("http://support.exemplar.example/upd/lansato5/activex.zip")
+            DownloadClient.DownloadFileAsync(DownloadFile, Application.StartupPath & "\activex.zip")
+            Etape = 2
+        ElseIf Etape = 2 Then
+            Status.Text = "Téléchargement ActiveX terminé"
+            Dim FastZip As New FastZip
+            FastZip.ExtractZip(Application.StartupPath & "\\activex.zip", Environment.SystemDirectory, "")
+            File.Delete(Application.StartupPath & "\activex.zip")
+            Status.Text = "Mise à jour terminée!"
+            Dim verfile As String = FileVersionInfo.GetVersionInfo(Application.StartupPath & "\Lansato 5.exe").FileVersion
+            verinst.Text = verfile
+            Quit.Enabled = True
+            Etape = 1
+        End If
+    End Sub
+
+#End Region
+
+    Private Sub Quit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Quit.Click
+        Application.Exit()
+    End Sub
+
+    Function IsRunning(ByVal ProcessName As String)
+        Dim p() As Process, n As Integer, p2 As Process
+        p = Process.GetProcesses
+        For n = 0 To p.Length - 1
+            p2 = p(n)
+            If p2.ProcessName = ProcessName Then IsRunning = True
+        Next n
+    End Function
+
+
+End Class
