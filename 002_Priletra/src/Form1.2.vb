@@ -52,8 +52,6 @@ Partial Public Class Form1
     Public CanMove As Boolean = True
     Public WithEvents VideoSettingsTimer As New System.Windows.Forms.Timer
     Public RatioLock As String = "43"
-    Private Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As System.Text.StringBuilder, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-    Private Declare Function WritePrivateProfileString Lib "kernel32.dll" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Long
     Public WithEvents BackCamChecker As New BackgroundWorker
     Private WithEvents CamStatus As New CamStatusEvents
     Public WithEvents TimerAutoCon As New System.Windows.Forms.Timer

@@ -4,18 +4,6 @@ Imports AxAXISMEDIACONTROLLib
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Public Nom(),
-           MacAdress(),
-           Relais(),
-           Type(),
-           Ip(),
-           Dns(),
-           WebPort(),
-           SerialPort(),
-           RtpPort() As String
-    Public Vx(),
-           Endpoint() As String
-
     Private Sub CamMu(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         ' Restores the image CamMd saved. cammdmu holds a single image shared by all thumbnails,
         ' so each mouse up relies on the mouse down just before it.

@@ -39,10 +39,10 @@ Partial Public Class Form1
 
 
         g.DrawImage(My.Resources.fondidentifiant, 0, 0, 202, 28)
-        g.DrawImage(My.Resources.fondidentifiantgreen, 0, 0, Math.Round(Percent * 202 / 100), 28)
+        g.DrawImage(My.Resources.fondidentifiantgreen, 0, 0, CInt(Math.Round(Percent * 202 / 100)), 28)
 
         If PiPPercent > 0 Then
-            g.DrawImage(My.Resources.fondidentifiantpipgreen, 0, 21, Math.Round(PiPPercent * 202 / 100), 7)
+            g.DrawImage(My.Resources.fondidentifiantpipgreen, 0, 21, CInt(Math.Round(PiPPercent * 202 / 100)), 7)
         End If
 
         If PiPPercent = 100 Then
@@ -261,7 +261,7 @@ Partial Public Class Form1
         ' were pressed.
         If Not FormBorderStyle = FormBorderStyle.None Then
             ReleaseCapture()
-            SendMessage(Handle.ToInt32, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
+            SendMessage(Handle.ToInt32, WM_NCLBUTTONDOWN, HTCAPTION, 0)
         End If
     End Sub
 

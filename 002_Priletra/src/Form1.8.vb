@@ -431,7 +431,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ManuellementToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigurerLeRouteurMenu.Click
-        Dim localHostIP As String = Dns.GetHostByName(Dns.GetHostName()).AddressList.GetValue(0).ToString()
+        Dim localHostIP As String = System.Net.Dns.GetHostByName(System.Net.Dns.GetHostName()).AddressList.GetValue(0).ToString()
         Shell("c:\program files\Internet Explorer\iexplore.exe http://" & localHostIP.Substring(0, localHostIP.LastIndexOf(".") + 1) & "1", AppWinStyle.NormalFocus, False, -1)
     End Sub
     Private Sub MiseAJourLansato5Menu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MiseAJourLansato5Menu.Click

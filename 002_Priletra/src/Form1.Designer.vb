@@ -323,7 +323,6 @@ Partial Class Form1
         '
         Me.CommandeTip.AutomaticDelay = 0
         Me.CommandeTip.AutoPopDelay = 2000
-        Me.CommandeTip.BackColor = System.Drawing.Color.Transparent
         Me.CommandeTip.ForeColor = System.Drawing.Color.Transparent
         Me.CommandeTip.InitialDelay = 2000
         Me.CommandeTip.ReshowDelay = 2000

@@ -16,30 +16,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     'INI FILE ACCESS FOR CAM INFO
-    Private Declare Function GetPrivateProfileString% Lib "kernel32" _
-       Alias "GetPrivateProfileStringA" _
-       (ByVal lpApplicationName$, _
-        ByVal lpKeyName As String, _
-        ByVal lpDefault$, _
-        ByVal lpReturnedString As _
-        System.Text.StringBuilder, _
-        ByVal nSize%, _
-        ByVal lpFileName$)
-    ''' <summary>
-    ''' Both INI calls bind the ANSI entry points, so section names, keys, values and the file path
-    ''' all go through the system code page. Text outside that code page does not survive a write
-    ''' and read back.
-    ''' </summary>
-    Private Declare Function WritePrivateProfileString& Lib "kernel32.dll" _
-        Alias "WritePrivateProfileStringA" _
-        (ByVal lpApplicationName$, _
-        ByVal lpKeyName As String, _
-        ByVal lpString$, _
-        ByVal lpFileName$)
-
     'FORM MOVEMENT
-    Private Declare Function ReleaseCapture Lib "user32" () As Integer
-    Private Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByRef lParam As Integer) As Integer
     ''' <summary>
     ''' Hit-test code for the caption area. Passed as wParam, it tells Windows the button went down
     ''' on the title bar even when the click was on a control.
@@ -53,9 +30,6 @@ Partial Public Class Form1
     Private Const WM_NCLBUTTONDOWN = &HA1
 
     'GETS THE MAC ADRESS DONT MIND THIS
-    <System.Runtime.InteropServices.DllImport("iphlpapi.dll", ExactSpelling:=True)> _
-    Public Shared Function SendARP(ByVal destIp As Int32, ByVal srcIP As Int32, ByVal macAddr() As Byte, ByRef physicalAddrLen As UInt32) As Int32
-    End Function
 
     'focus inits
     Private Declare Function SetFocus Lib "user32" (ByVal hwnd As Long) As Long
