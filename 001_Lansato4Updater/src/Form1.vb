@@ -38,7 +38,7 @@ Public Class Form1
     End Sub
 
     Private Sub install_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles install.Click
-        If IsRunning("Lansato 6") = True Then
+        If IsRunning("Lansato 5") = True Then
             MsgBox("Vous devez d'abord fermer Priletra")
         Else
             Quit.Enabled = False
@@ -81,7 +81,7 @@ Public Class Form1
         ElseIf Etape = 2 Then
             Status.Text = "Téléchargement ActiveX terminé"
             Dim FastZip As New FastZip
-            FastZip.ExtractZip(Application.StartupPath & "\\activex.zip", Environment.SystemDirectory, "")
+            FastZip.ExtractZip(Application.StartupPath & "\\activex.zip", If(Environment.SystemDirectory = "", CurDir(), Environment.SystemDirectory), "")
             File.Delete(Application.StartupPath & "\activex.zip")
             Status.Text = "Mise à jour terminée!"
             Dim verfile As String = FileVersionInfo.GetVersionInfo(Application.StartupPath & "\Lansato 5.exe").FileVersion

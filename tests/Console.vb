@@ -1,0 +1,68 @@
+Imports System.Threading
+
+''' <summary>
+''' The console's state for a test: an empty registry key, the Confs folder beside the exe, and
+''' confs whose licence entry decrypts to something other than a licence (no key is made).
+''' </summary>
+Public Module ConsoleState
+    Public ReadOnly Confs As String = Path.Combine(Folder, "Confs")
+
+    Public Sub Reset()
+        My.Computer.Registry.CurrentUser.DeleteSubKeyTree("Software\Eltavik\Lansato5", False)
+        If Directory.Exists(Confs) Then Directory.Delete(Confs, True)
+        Directory.CreateDirectory(Confs)
+    End Sub
+
+    Private Function Noise() As String
+        Dim b(31) As Byte
+        Dim r As New Random
+        r.NextBytes(b)
+        Return Convert.ToBase64String(b)
+    End Function
+
+    Public Function ConfText(ByVal nom As String) As String
+        Return "[GENERAL]" & vbCrLf & "Nom=" & nom & vbCrLf & "Login=" & Noise() & vbCrLf & "Pass=" & Noise() & vbCrLf &
+               "[LICENCES]" & vbCrLf & "Lansato5=" & Noise() & vbCrLf &
+               "[1]" & vbCrLf & "Nom=Portail" & vbCrLf & "Mac=" & Noise() & vbCrLf & "Ip=127.0.0.1" & vbCrLf
+    End Function
+
+    ''' <summary>Starts the console through its own start class on a thread of its own.</summary>
+    Public Function StartConsole() As Thread
+        Dim t As New Thread(Sub() Call New Priletra.My.MyApplication().Run(New String() {}))
+        t.SetApartmentState(ApartmentState.STA)
+        t.IsBackground = True
+        t.Start()
+        Return t
+    End Function
+
+    Public Function MainForm() As Priletra.Form1
+        Dim f As Priletra.Form1 = Nothing
+        WaitFor(Function()
+                    f = Application.OpenForms.OfType(Of Priletra.Form1).FirstOrDefault
+                    Return f IsNot Nothing AndAlso f.Visible
+                End Function, 20)
+        Return f
+    End Function
+End Module
+
+Public Class ConsoleStartTests
+    <Fact>
+    Public Sub StartsThroughItsOwnStartAndListsTheIdentifiants()
+        Reset()
+        File.WriteAllText(Path.Combine(Confs, "demo.in5"), ConfText("Demo"))
+        Dim t As Thread = StartConsole()
+        Assert.Equal("Aucune Licence pour Lansato 6 dans cet identifiant.", AnswerMsgBox(seconds:=20))
+        Dim f As Priletra.Form1 = MainForm()
+        Assert.NotNull(f)
+        For Each d In {"Confs", "Photos", "Enregistrements"}
+            Assert.True(Directory.Exists(Path.Combine(Folder, d)))
+        Next
+        f.Invoke(Sub()
+                     Assert.Equal({"demo"}, f.IdentifiantList.Items.Cast(Of String).ToArray)
+                     Assert.Equal("Demo", f.CurrentIdentifiant)
+                     Assert.Equal(0, f.CamContainer.Controls.Count)
+                     f.Close()
+                 End Sub)
+        Assert.True(t.Join(10000))
+    End Sub
+End Class

@@ -1,0 +1,89 @@
+Imports System.Threading
+Imports System.Reflection
+
+''' <summary>
+''' Runs the forms on one UI thread with its own message loop, as the programs do, and lets a
+''' test act on it, wait for it and answer its message boxes. The VB default form instances
+''' belong to this thread.
+''' </summary>
+Public Module Ui
+    Private Marshal As Control
+    Private ServerProcess As Process
+    Public ReadOnly Folder As String = Application.StartupPath
+    Public ReadOnly VendorFolder As String = Path.Combine(Folder, "vendor-test")
+    Public Const VendorPort As Integer = 8099
+
+    Sub New()
+        Dim ready As New ManualResetEvent(False)
+        Dim created As Control = Nothing
+        Dim t As New Thread(Sub()
+                                SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
+                                created = New Control
+                                created.CreateControl()
+                                Dim h As IntPtr = created.Handle
+                                ready.Set()
+                                Do
+                                    Application.Run()
+                                Loop
+                            End Sub)
+        t.IsBackground = True
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        ready.WaitOne()
+        Marshal = created
+        Directory.CreateDirectory(Path.Combine(VendorFolder, "confs"))
+        ServerProcess = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Folder, "stubs", "VendorServer.exe") & """ " & VendorPort & " """ & VendorFolder & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() ServerProcess.Kill()
+        Thread.Sleep(500)
+    End Sub
+
+    ''' <summary>Runs the action on the UI thread and waits for it.</summary>
+    Public Sub Run(ByVal action As Action)
+        Marshal.Invoke(action)
+    End Sub
+
+    Public Function Run(Of T)(ByVal f As Func(Of T)) As T
+        Return CType(Marshal.Invoke(f), T)
+    End Function
+
+    ''' <summary>Starts the action on the UI thread without waiting (for actions that open a modal box).</summary>
+    Public Sub Post(ByVal action As Action)
+        Marshal.BeginInvoke(action)
+    End Sub
+
+    Public Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 10) As Boolean
+        Dim limit As Date = Now.AddSeconds(seconds)
+        While Now < limit
+            If Run(condition) Then Return True
+            Thread.Sleep(50)
+        End While
+        Return False
+    End Function
+
+    Public Function OpenForm(Of T As Form)() As T
+        Return Run(Function() Application.OpenForms.OfType(Of T).FirstOrDefault)
+    End Function
+
+    ''' <summary>
+    ''' Waits for the next message box, answers it and returns its text (Nothing if none came).
+    ''' </summary>
+    Public Function AnswerMsgBox(Optional ByVal answer As DialogResult = DialogResult.OK, Optional ByVal seconds As Integer = 10) As String
+        Dim box As Form = Nothing
+        WaitFor(Function()
+                    box = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.GetType.Name = "MessageBoxForm")
+                    Return box IsNot Nothing
+                End Function, seconds)
+        If box Is Nothing Then Return Nothing
+        Dim text As String = CStr(box.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
+        box.Invoke(Sub()
+                       box.DialogResult = answer
+                       box.Close()
+                   End Sub)
+        Return text
+    End Function
+
+    ''' <summary>Calls a private handler of a form on the UI thread.</summary>
+    Public Sub Invoke(ByVal target As Object, ByVal name As String, ParamArray args() As Object)
+        Run(Sub() target.GetType.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, args))
+    End Sub
+End Module
