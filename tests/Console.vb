@@ -26,6 +26,49 @@ Public Module ConsoleState
                "[1]" & vbCrLf & "Nom=Portail" & vbCrLf & "Mac=" & Noise() & vbCrLf & "Ip=127.0.0.1" & vbCrLf
     End Function
 
+    ''' <summary>The console's main form on the UI thread, shown as the program shows it.</summary>
+    Public Function ShowConsole() As Priletra.Form1
+        Dim f As Priletra.Form1 = Run(Function() Priletra.My.MyProject.Forms.Form1)
+        Shown = False
+        Post(Sub()
+                 f.Show()
+                 Shown = True
+             End Sub)
+        Return f
+    End Function
+    Private Shown As Boolean
+
+    ''' <summary>
+    ''' Shows the console with confs in Confs: the first one is selected at start and its licence
+    ''' refused; returns once the window is up.
+    ''' </summary>
+    Public Function StartWithConfs() As Priletra.Form1
+        Dim f As Priletra.Form1 = ShowConsole()
+        Assert.Equal("Aucune Licence pour Lansato 6 dans cet identifiant.", AnswerMsgBox())
+        Assert.True(WaitFor(Function() Shown))
+        Return f
+    End Function
+
+    ''' <summary>Closes the open windows from the top down, so each modal box ends its own loop.</summary>
+    Public Sub CloseConsole()
+        For i As Integer = 1 To 30
+            Dim top As Form = Run(Function() Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso Not f.InvokeRequired))
+            If top Is Nothing Then Exit For
+            top.BeginInvoke(New MethodInvoker(AddressOf top.Close)).AsyncWaitHandle.WaitOne(2000)
+            Thread.Sleep(100)
+        Next
+        Run(Sub()
+                For Each f In Application.OpenForms.Cast(Of Form).ToArray
+                    If Not f.InvokeRequired Then f.Dispose()
+                Next
+            End Sub)
+    End Sub
+
+    Public Sub ServeConf(ByVal login As String, ByVal pass As String, ByVal text As String)
+        Directory.CreateDirectory(Path.Combine(VendorFolder, "confs", login))
+        File.WriteAllText(Path.Combine(VendorFolder, "confs", login, pass & ".in5"), text)
+    End Sub
+
     ''' <summary>Starts the console through its own start class on a thread of its own.</summary>
     Public Function StartConsole() As Thread
         Dim t As New Thread(Sub() Call New Priletra.My.MyApplication().Run(New String() {}))

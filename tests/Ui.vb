@@ -48,7 +48,13 @@ Public Module Ui
 
     ''' <summary>Starts the action on the UI thread without waiting (for actions that open a modal box).</summary>
     Public Sub Post(ByVal action As Action)
-        Marshal.BeginInvoke(action)
+        Marshal.BeginInvoke(Sub()
+                                Try
+                                    action()
+                                Catch ex As Exception
+                                    Console.WriteLine(ex)
+                                End Try
+                            End Sub)
     End Sub
 
     Public Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 10) As Boolean
@@ -70,7 +76,7 @@ Public Module Ui
     Public Function AnswerMsgBox(Optional ByVal answer As DialogResult = DialogResult.OK, Optional ByVal seconds As Integer = 10) As String
         Dim box As Form = Nothing
         WaitFor(Function()
-                    box = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.GetType.Name = "MessageBoxForm")
+                    box = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.GetType.Name = "MessageBoxForm" AndAlso f.Visible)
                     Return box IsNot Nothing
                 End Function, seconds)
         If box Is Nothing Then Return Nothing
@@ -81,6 +87,21 @@ Public Module Ui
                    End Sub)
         Return text
     End Function
+
+    ''' <summary>Waits for the next file dialog and opens the given path with it.</summary>
+    Public Sub AnswerFileDialog(ByVal file As String)
+        Dim box As Form = Nothing
+        WaitFor(Function()
+                    box = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.GetType.Name = "DialogForm" AndAlso f.Visible)
+                    Return box IsNot Nothing
+                End Function)
+        Dim dialog As Object = box.GetType.GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)
+        Dim t As Type = GetType(FileDialog)
+        box.Invoke(Sub()
+                       CType(t.GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), ComboBox).Text = file
+                       t.GetMethod("OnClickOpenSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dialog, {Nothing, EventArgs.Empty})
+                   End Sub)
+    End Sub
 
     ''' <summary>Calls a private handler of a form on the UI thread.</summary>
     Public Sub Invoke(ByVal target As Object, ByVal name As String, ParamArray args() As Object)

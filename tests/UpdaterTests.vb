@@ -47,6 +47,7 @@ Public Class UpdaterTests
     <Fact>
     Public Sub InstallRefusesWhileTheConsoleRuns()
         Dim f = Start("9.9.9.9")
+        ConsoleState.Reset()
         ' Under Mono a process is named after its runtime binary: the console runs here under a
         ' copy of the runtime named like the Windows program, "Lansato 5".
         Dim runtime As String = Path.Combine(Path.GetTempPath, "Lansato 5")

@@ -111,9 +111,10 @@ Public Class ConfDownaloader
 
     Private Function StaysInConfsFolder(ByVal ConfName As String) As Boolean
         Try
-            Dim baseDir As String = System.IO.Path.GetFullPath(Application.StartupPath & "\Confs\")
-            Dim target As String = System.IO.Path.GetFullPath(baseDir & ConfName & ".in5")
-            Return String.Equals(System.IO.Path.GetDirectoryName(target) & "\", baseDir, StringComparison.OrdinalIgnoreCase)
+            Dim sep As String = System.IO.Path.DirectorySeparatorChar
+            Dim baseDir As String = System.IO.Path.GetFullPath((Application.StartupPath & "\Confs\").Replace("\", sep))
+            Dim target As String = System.IO.Path.GetFullPath((baseDir & ConfName & ".in5").Replace("\", sep))
+            Return String.Equals(System.IO.Path.GetDirectoryName(target) & sep, baseDir, StringComparison.OrdinalIgnoreCase)
         Catch ex As Exception
             Return False
         End Try

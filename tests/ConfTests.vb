@@ -1,0 +1,201 @@
+Imports Priletra
+
+''' <summary>
+''' The console's configuration jobs (identifiants in Confs), through Form1 and ConfDownaloader
+''' against the stand-in configuration server. Every conf here has no licence.
+''' </summary>
+Public Class ConfTests
+    Implements IDisposable
+
+    Private Const NoLicence As String = "Aucune Licence pour Lansato 6 dans cet identifiant."
+
+    Public Sub New()
+        Reset()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseConsole()
+    End Sub
+
+    Private Function Downloader() As ConfDownaloader
+        Dim d As ConfDownaloader = Nothing
+        WaitFor(Function()
+                    d = Application.OpenForms.OfType(Of ConfDownaloader).FirstOrDefault
+                    Return d IsNot Nothing AndAlso d.Visible
+                End Function)
+        Return d
+    End Function
+
+    Private Function Download(ByVal login As String, ByVal pass As String, ByVal status As String) As ConfDownaloader
+        Dim d As ConfDownaloader = Downloader()
+        Run(Sub()
+                d.IdentifiantText.Text = login
+                d.PassText.Text = pass
+            End Sub)
+        Post(Sub() d.OK_Button.PerformClick())
+        Assert.True(WaitFor(Function() d.Status.Text = status), Run(Function() d.Status.Text))
+        Return d
+    End Function
+
+    Private Function Listed(ByVal f As Form1) As String()
+        Return Run(Function() f.IdentifiantList.Items.Cast(Of String).ToArray)
+    End Function
+
+    <Fact>
+    Public Sub WithoutConfsTheDownloaderOpensAndDownloadsByLoginAndPassword()
+        ServeConf("alice", "secret", ConfText("Site Nord"))
+        Dim f = ShowConsole()
+        Dim d = Download("alice", "secret", "Site_Nord.in5 Téléchargé!")
+        Assert.True(File.Exists(Path.Combine(Confs, "Site_Nord.in5")))
+        Assert.False(File.Exists(Path.Combine(Confs, "NewConf.in5")))
+        Assert.Equal(100, Run(Function() d.ProgressBaW.Value))
+        ' The downloader closes itself after its count down, and the console shows the new list
+        ' (if the folder watcher listed it first, it is selected and its licence refused).
+        Assert.True(WaitFor(Function() Not d.Visible, 15), "downloader still open")
+        AnswerMsgBox(seconds:=3)
+        Assert.True(WaitFor(Function() f.Visible, 15), "console not shown")
+        Assert.Equal({"Site_Nord"}, Listed(f))
+    End Sub
+
+    <Fact>
+    Public Sub DownloadRefusesAWrongPasswordAndAnInvalidName()
+        ServeConf("alice", "secret", ConfText("Site"))
+        ServeConf("mallory", "x", ConfText("../Evil"))
+        ShowConsole()
+        Download("alice", "wrong", "Identifiant ou Mot de passe éronés")
+        Download("mallory", "x", "Nom de configuration invalide")
+        Assert.Empty(Directory.GetFiles(Confs))
+        Assert.False(File.Exists(Path.Combine(Folder, "Evil.in5")))
+    End Sub
+
+    <Fact>
+    Public Sub DownloadAsksBeforeReplacingAnExistingConf()
+        File.WriteAllText(Path.Combine(Confs, "Site.in5"), ConfText("Ancien"))
+        ServeConf("alice", "secret", ConfText("Site"))
+        Dim f = StartWithConfs()
+        Post(Sub() f.NouveauIdentifiantWebMenu.PerformClick())
+        Dim d = Downloader()
+        Run(Sub()
+                d.IdentifiantText.Text = "alice"
+                d.PassText.Text = "secret"
+            End Sub)
+        Post(Sub() d.OK_Button.PerformClick())
+        Dim asked As String = AnswerMsgBox(DialogResult.No)
+        Assert.Equal("Ce fichier existe déja, voulez vous le remplacer?", asked)
+        Assert.Contains("Ancien", File.ReadAllText(Path.Combine(Confs, "Site.in5")))
+        Assert.True(WaitFor(Function() d.OK_Button.Enabled))
+        Post(Sub() d.OK_Button.PerformClick())
+        Assert.Equal("Ce fichier existe déja, voulez vous le remplacer?", AnswerMsgBox(DialogResult.Yes))
+        Assert.True(WaitFor(Function() d.Status.Text = "Site.in5 Téléchargé!"))
+        Assert.Contains("Nom=Site", File.ReadAllText(Path.Combine(Confs, "Site.in5")))
+    End Sub
+
+    <Fact>
+    Public Sub UpdateDownloadsAgainWithTheCurrentLoginAndPassword()
+        File.WriteAllText(Path.Combine(Confs, "Site.in5"), ConfText("Ancien"))
+        ServeConf("alice", "secret", ConfText("Site"))
+        Dim f = StartWithConfs()
+        ' LoadConf keeps these once the licence check has passed.
+        Run(Sub()
+                f.Login = "alice"
+                f.Pass = "secret"
+            End Sub)
+        Post(Sub() f.MettreAJourIdentifiantMenu.PerformClick())
+        Dim d = Downloader()
+        Assert.True(WaitFor(Function() d.Status.Text = "Site.in5 mis à jour!"))
+        Assert.Contains("Nom=Site", File.ReadAllText(Path.Combine(Confs, "Site.in5")))
+        Assert.Equal(NoLicence, AnswerMsgBox(seconds:=15))
+    End Sub
+
+    <Fact>
+    Public Sub ImportCopiesAConfFileAndRefusesOtherFiles()
+        Dim source As String = Path.Combine(Path.GetTempPath, "Import.in5")
+        File.WriteAllText(source, ConfText("Import"))
+        File.WriteAllText(Path.Combine(Confs, "Autre.in5"), ConfText("Autre"))
+        Dim f = StartWithConfs()
+        Post(Sub() f.MAJIdentifiantFichierMenu.PerformClick())
+        AnswerFileDialog(source)
+        Assert.Equal(NoLicence, AnswerMsgBox())
+        Assert.Equal(File.ReadAllText(source), File.ReadAllText(Path.Combine(Confs, "Import.in5")))
+        Assert.Equal("Import", Run(Function() f.IdentifiantList.SelectedItem))
+        Post(Sub() f.MAJIdentifiantFichierMenu.PerformClick())
+        AnswerFileDialog(source)
+        Assert.Equal("Le Fichier Existe Déja, Voulez vous l'écraser?", AnswerMsgBox(DialogResult.Yes))
+        Dim other As String = Path.Combine(Path.GetTempPath, "Import.txt")
+        File.WriteAllText(other, "x")
+        Post(Sub() f.MAJIdentifiantFichierMenu.PerformClick())
+        AnswerFileDialog(other)
+        Assert.Equal("Fichier Incompatible avec Lansato 6", AnswerMsgBox())
+        Assert.Equal({"Autre", "Import"}, Listed(f).OrderBy(Function(n) n).ToArray)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteRemovesTheSelectedConf()
+        File.WriteAllText(Path.Combine(Confs, "Site.in5"), ConfText("Site"))
+        Dim f = StartWithConfs()
+        ' Shown, the list is filled again and nothing is selected: the user picks one first.
+        Post(Sub() f.IdentifiantList.SelectedItem = "Site")
+        AnswerMsgBox()
+        Post(Sub() f.SupprimerIdentifiantMenu.PerformClick())
+        Assert.Contains("a été supprimé avec succès", AnswerMsgBox())
+        Assert.False(File.Exists(Path.Combine(Confs, "Site.in5")))
+        Assert.Empty(Listed(f))
+    End Sub
+
+    <Fact>
+    Public Sub SearchFiltersTheListIgnoringCase()
+        For Each n In {"Nord", "Sud", "Nordest"}
+            File.WriteAllText(Path.Combine(Confs, n & ".in5"), ConfText(n))
+        Next
+        Dim f = StartWithConfs()
+        Run(Sub() f.Search.Text = "NORD")
+        Assert.Equal({"Nord", "Nordest"}, Listed(f).OrderBy(Function(n) n).ToArray)
+        Run(Sub() f.Search.Text = "")
+        Assert.Equal(3, Listed(f).Length)
+    End Sub
+
+    <Fact>
+    Public Sub SelectingAConfChecksItsLicence()
+        File.WriteAllText(Path.Combine(Confs, "Nord.in5"), ConfText("Nord"))
+        File.WriteAllText(Path.Combine(Confs, "Sud.in5"), ConfText("Sud"))
+        Dim f = StartWithConfs()
+        Post(Sub() f.IdentifiantList.SelectedItem = "Sud")
+        Assert.Equal(NoLicence, AnswerMsgBox())
+        Run(Sub()
+                Assert.Equal("Sud", f.CurrentIdentifiant)
+                Assert.Equal(0, f.CamContainer.Controls.Count)
+                Assert.Null(f.Login)
+            End Sub)
+    End Sub
+End Class
+
+''' <summary>The INI rules the configuration jobs rest on, through Form1's ReadConf and WriteConf.</summary>
+Public Class IniTests
+    Private ReadOnly Conf As String = Path.Combine(Path.GetTempPath, "ini-test.in5")
+
+    <Fact>
+    Public Sub ReadsSectionsAndKeysIgnoringCaseAndGivesNothingForTheMissing()
+        File.WriteAllText(Conf, "[GENERAL]" & vbCrLf & " Nom = Site Nord " & vbCrLf & "Url=a=b" & vbCrLf & "[1]" & vbCrLf & "Nom=Portail" & vbCrLf)
+        Dim f As Form1 = Run(Function() Priletra.My.MyProject.Forms.Form1)
+        Assert.Equal("Site Nord", f.ReadConf("general", "NOM", Conf))
+        Assert.Equal("a=b", f.ReadConf("GENERAL", "Url", Conf))
+        Assert.Equal("Portail", f.ReadConf("1", "Nom", Conf))
+        Assert.Equal("nothing", f.ReadConf("2", "Nom", Conf))
+        Assert.Equal("nothing", f.ReadConf("1", "Ip", Conf))
+        Assert.Equal("nothing", f.ReadConf("1", "Nom", Conf & ".absent"))
+    End Sub
+
+    <Fact>
+    Public Sub WritesReplaceKeysAndAddKeysAndSections()
+        File.WriteAllText(Conf, "[1]" & vbCrLf & "Nom=Portail" & vbCrLf & "Mac=old" & vbCrLf & "[2]" & vbCrLf & "Nom=Cour" & vbCrLf)
+        Dim f As Form1 = Run(Function() Priletra.My.MyProject.Forms.Form1)
+        Assert.True(f.WriteConf("1", "mac", "new", Conf))
+        Assert.True(f.WriteConf("1", "Ip", "10.0.0.1", Conf))
+        Assert.True(f.WriteConf("3", "Nom", "Jardin", Conf))
+        Assert.Equal("new", f.ReadConf("1", "Mac", Conf))
+        Assert.Equal("10.0.0.1", f.ReadConf("1", "Ip", Conf))
+        Assert.Equal("Cour", f.ReadConf("2", "Nom", Conf))
+        Assert.Equal("Jardin", f.ReadConf("3", "Nom", Conf))
+        Assert.Equal(1, File.ReadAllLines(Conf).Count(Function(l) l.StartsWith("[1]")))
+    End Sub
+End Class
