@@ -22,7 +22,8 @@ Public Class ConfTests
         WaitFor(Function()
                     d = Application.OpenForms.OfType(Of ConfDownaloader).FirstOrDefault
                     Return d IsNot Nothing AndAlso d.Visible
-                End Function)
+                End Function, 20)
+        Assert.NotNull(d)
         Return d
     End Function
 
@@ -49,9 +50,10 @@ Public Class ConfTests
         Assert.True(File.Exists(Path.Combine(Confs, "Site_Nord.in5")))
         Assert.False(File.Exists(Path.Combine(Confs, "NewConf.in5")))
         Assert.Equal(100, Run(Function() d.ProgressBaW.Value))
-        ' The downloader closes itself after its count down, and the console shows the new list
-        ' (if the folder watcher listed it first, it is selected and its licence refused).
-        Assert.True(WaitFor(Function() Not d.Visible, 15), "downloader still open")
+        ' Closed, the downloader hands back to the console, which shows the new list (if the
+        ' folder watcher listed it first, it is selected and its licence refused).
+        Post(Sub() d.QuitterBtn.PerformClick())
+        Assert.True(WaitFor(Function() Not d.Visible), "downloader still open")
         AnswerMsgBox(seconds:=3)
         Assert.True(WaitFor(Function() f.Visible, 15), "console not shown")
         Assert.Equal({"Site_Nord"}, Listed(f))

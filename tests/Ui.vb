@@ -17,12 +17,14 @@ Public Module Ui
         Dim ready As New ManualResetEvent(False)
         Dim created As Control = Nothing
         Dim t As New Thread(Sub()
-                                SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
                                 created = New Control
                                 created.CreateControl()
                                 Dim h As IntPtr = created.Handle
                                 ready.Set()
+                                ' A program's Application.Exit ends the loop, and the loop's end
+                                ' takes its synchronization context with it: both come back here.
                                 Do
+                                    SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
                                     Application.Run()
                                 Loop
                             End Sub)

@@ -114,8 +114,8 @@ Namespace AxAXISMEDIACONTROLLib
         End Sub
 
         Public Sub SaveCurrentImage(ByVal theOptions As Integer, ByVal theFileName As String)
-            Using bmp As New Bitmap(Math.Max(Width, 1), Math.Max(Height, 1))
-                bmp.Save(theFileName, Imaging.ImageFormat.Jpeg)
+            Using bmp As New Bitmap(Math.Max(Width, 1), Math.Max(Height, 1)), file As New IO.FileStream(theFileName, IO.FileMode.Create)
+                bmp.Save(file, Imaging.ImageFormat.Jpeg)
             End Using
         End Sub
 
@@ -160,8 +160,17 @@ Namespace AxAXISMEDIACONTROLLib
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
+        ' The player is made at the end of the designer's set-up, as an ActiveX host makes its
+        ' control, so it counts as created while its container is still hidden.
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            CreateHandle()
         End Sub
+
+        Public Shadows ReadOnly Property Created As Boolean
+            Get
+                Return IsHandleCreated
+            End Get
+        End Property
     End Class
 
 End Namespace
