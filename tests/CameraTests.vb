@@ -160,7 +160,7 @@ Public Class CameraTests
             Post(Sub() CameraSet.Call(s.Form, "RestartServ"))
             Assert.Equal("Le serveur de Cam1 va maintenant redémarrer. veuillez patienter...", AnswerMsgBox())
             Assert.True(s.Cams(0).Received("/axis-cgi/admin/restart.cgi"))
-            Assert.False(s.Cams(0).Lines.Any(Function(l) l.Contains("arret")))
+            Assert.False(s.Cams(0).Received(0, "arret"))
             Post(Sub() CameraSet.Call(s.Form, "ShowCamInfo"))
             Dim info As ShowCamInfo = Nothing
             Assert.True(WaitFor(Function()

@@ -1,33 +1,43 @@
-Imports System.Collections.Concurrent
 Imports System.Reflection
 Imports Priletra
 
 ''' <summary>A camera stand-in process on 127.0.0.1, with the lines it printed.</summary>
 Public Class CameraStandIn
     Implements IDisposable
-    Public ReadOnly Lines As New ConcurrentQueue(Of String)
+    Public ReadOnly Lines As New List(Of String)
     Private ReadOnly Server As Process
     Public ReadOnly WebPort, RtpPort, SerialPort As Integer
 
     Public Sub New(ByVal web As Integer)
         WebPort = web : RtpPort = web + 1 : SerialPort = web + 2
         Server = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Folder, "stubs", "CameraServer.exe") & """ " & WebPort & " " & RtpPort & " " & SerialPort) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        AddHandler Server.OutputDataReceived, Sub(s, e) If e.Data IsNot Nothing Then Lines.Enqueue(e.Data)
+        AddHandler Server.OutputDataReceived, Sub(s, e)
+                                                  If e.Data Is Nothing Then Exit Sub
+                                                  SyncLock Lines
+                                                      Lines.Add(e.Data)
+                                                  End SyncLock
+                                              End Sub
         Server.BeginOutputReadLine()
         Threading.Thread.Sleep(400)
     End Sub
 
-    ''' <summary>Waits for a request line holding every given part, and takes the lines up to it.</summary>
+    ''' <summary>Waits for the first request line, not yet taken, that holds every given part, and takes it.</summary>
     Public Function Received(ParamArray parts() As String) As Boolean
-        Dim limit As Date = Now.AddSeconds(10)
-        While Now < limit
-            Dim l As String = Nothing
-            If Lines.TryDequeue(l) Then
-                If parts.All(Function(p) l.Contains(p)) Then Return True
-            Else
-                Threading.Thread.Sleep(50)
-            End If
-        End While
+        Return Received(10, parts)
+    End Function
+
+    Public Function Received(ByVal seconds As Integer, ParamArray parts() As String) As Boolean
+        Dim limit As Date = Now.AddSeconds(seconds)
+        Do
+            SyncLock Lines
+                Dim l As String = Lines.FirstOrDefault(Function(x) parts.All(Function(p) x.Contains(p)))
+                If l IsNot Nothing Then
+                    Lines.Remove(l)
+                    Return True
+                End If
+            End SyncLock
+            Threading.Thread.Sleep(50)
+        Loop While Now < limit
         Return False
     End Function
 
@@ -124,7 +134,7 @@ Public Class CameraSet
 
     Public Sub Connect(ByVal n As Integer)
         Click(n)
-        Assert.True(WaitFor(Function() Form.Percent = 100), "stream not up")
+        Assert.True(WaitFor(Function() Form.Percent = 100, 20), Run(Function() "stream not up: " & Form.Percent & " " & Form.AxisServ.Status & " " & Form.CamNr & " " & Form.Endpoint(n) & " " & Form.AxisServ.MediaURL))
         Assert.True(Cams(n - 1).Received("/axis-cgi/com/ptz.cgi", "info=1", "user=alice"))
     End Sub
 

@@ -14,6 +14,9 @@ Public Module Ui
     Public Const VendorPort As Integer = 8099
 
     Sub New()
+        ' Every console window keeps pool threads busy for its lifetime (the auto-connect wait),
+        ' so the pool starts with room for the many windows a test run opens.
+        ThreadPool.SetMinThreads(64, 64)
         Dim ready As New ManualResetEvent(False)
         Dim created As Control = Nothing
         Dim t As New Thread(Sub()
