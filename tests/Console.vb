@@ -97,6 +97,8 @@ Public Class ConsoleStartTests
         Assert.Equal("Aucune Licence pour Lansato 6 dans cet identifiant.", AnswerMsgBox(seconds:=20))
         Dim f As Priletra.Form1 = MainForm()
         Assert.NotNull(f)
+        ' Lets the start finish showing the window before the test acts on it.
+        Thread.Sleep(1000)
         For Each d In {"Confs", "Photos", "Enregistrements"}
             Assert.True(Directory.Exists(Path.Combine(Folder, d)))
         Next

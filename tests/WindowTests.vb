@@ -1,0 +1,211 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports Priletra
+
+''' <summary>The console's window jobs and tools, through Form1 as the program shows it.</summary>
+Public Class WindowTests
+    Implements IDisposable
+
+    Private ReadOnly F As Form1
+
+    Public Sub New()
+        Reset()
+        File.WriteAllText(Path.Combine(Confs, "Site.in5"), ConfText("Site"))
+        F = StartWithConfs()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseConsole()
+    End Sub
+
+    Private Sub Key(ByVal k As Keys)
+        Run(Sub() F.MeKeyDown(F, New KeyEventArgs(k)))
+        Run(Sub() F.MeKeyUp(F, New KeyEventArgs(k)))
+    End Sub
+
+    Private Sub [Call](ByVal name As String, ParamArray args() As Object)
+        Run(Sub() CameraSet.Call(F, name, args))
+    End Sub
+
+    <Fact>
+    Public Sub SpaceAndEscapeToggleFullScreen()
+        Key(Keys.Space)
+        ' The window manager here makes the window as wide as the screen.
+        Assert.True(WaitFor(Function() F.FormBorderStyle = FormBorderStyle.None And F.Width >= Screen.PrimaryScreen.Bounds.Width))
+        Key(Keys.Escape)
+        Assert.True(WaitFor(Function() F.FormBorderStyle = FormBorderStyle.Sizable And F.WindowState = FormWindowState.Normal))
+        Key(Keys.Escape)
+        Assert.Equal(FormBorderStyle.Sizable, Run(Function() F.FormBorderStyle))
+        [Call]("MaximizeButton_MU", F.MaximizeButton, New MouseEventArgs(MouseButtons.Left, 1, 30, 2, 0))
+        Assert.True(WaitFor(Function() F.FormBorderStyle = FormBorderStyle.None))
+    End Sub
+
+    <Fact>
+    Public Sub TheControllerColumnHidesAndReturns()
+        Dim width As Integer = Run(Function() F.Width)
+        [Call]("OpenCloseController_Mouseup")
+        Run(Sub()
+                Assert.Equal(0, F.MainTableLayoutPanel.ColumnStyles(1).Width)
+                Assert.Equal(New Size(578, 500), F.MinimumSize)
+                Assert.Equal(width - 255, F.Width)
+            End Sub)
+        [Call]("MaximizeButton_MU", F.MaximizeButton, New MouseEventArgs(MouseButtons.Left, 1, 2, 30, 0))
+        Run(Sub()
+                Assert.Equal(255, F.MainTableLayoutPanel.ColumnStyles(1).Width)
+                Assert.Equal(New Size(833, 500), F.MinimumSize)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RatioLockCyclesAndSetsTheHeight()
+        Run(Sub() F.Width = 1000)
+        Assert.Equal(CInt((1000 - 255) / 1.265 + 27), Run(Function() F.Height))
+        [Call]("RatioLock_MU")
+        Run(Sub()
+                Assert.Equal("169", F.RatioLock)
+                Assert.Equal(CInt(1000 * 1.485), F.Width)
+                Assert.Equal(CInt((F.Width - 255) / 1.75 + 27), F.Height)
+            End Sub)
+        [Call]("RatioLock_MU")
+        Run(Sub() F.Height = 600)
+        Assert.Equal("False", Run(Function() F.RatioLock))
+        Assert.Equal(600, Run(Function() F.Height))
+        [Call]("RatioLock_MU")
+        Assert.Equal("43", Run(Function() F.RatioLock))
+    End Sub
+
+    <Fact>
+    Public Sub TheStripSlidesOneThumbnailAStepWithinItsLimits()
+        Run(Sub()
+                For i As Integer = 1 To 6
+                    F.CamContainer.Controls.Add(New PictureBox With {.Name = i.ToString, .Size = New Size(73, 60), .Location = New Point(73 * i - 73, 0)})
+                Next
+                F.CamContainer.Width = 7 * 73
+                F.CamContainer.Location = New Point(0, 0)
+            End Sub)
+        Dim xs As New List(Of Integer)
+        For i As Integer = 1 To 4
+            [Call]("SlideRight_Click")
+            xs.Add(Run(Function() F.CamContainer.Location.X))
+        Next
+        Assert.Equal({-73, -146, -219, -219}, xs.ToArray)
+        [Call]("CamContainer_Paint", F.CamContainer, New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120))
+        Assert.Equal(-146, Run(Function() F.CamContainer.Location.X))
+        [Call]("SlideLeft_Click")
+        [Call]("SlideLeft_Click")
+        [Call]("SlideLeft_Click")
+        Assert.Equal(0, Run(Function() F.CamContainer.Location.X))
+    End Sub
+
+    <Fact>
+    Public Sub TouchHelpShowsOnTheOverlayWhilePressed()
+        Dim overlay As Form2 = Run(Function() Priletra.My.MyProject.Forms.Form2)
+        [Call]("ShowTouchHelp_Click")
+        Run(Sub()
+                Assert.Equal(0.5, overlay.Opacity, 2)
+                Assert.NotNull(overlay.Haut.BackgroundImage)
+            End Sub)
+        [Call]("HideTouchHelp_Click")
+        Run(Sub()
+                Assert.Equal(0.01, overlay.Opacity, 2)
+                Assert.Null(overlay.Haut.BackgroundImage)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub APressOnTheVideoAreaDragsTheWindow()
+        Dim start As Point = Run(Function() F.Location)
+        Dim grab As Point = Run(Function() F.VideoPanel.PointToScreen(New Point(100, 100)))
+        Xdotool("mousemove", grab.X, grab.Y, "mousedown", 1)
+        Threading.Thread.Sleep(300)
+        Post(Sub() CameraSet.Call(F, "Pictures_MouseDown"))
+        Threading.Thread.Sleep(300)
+        Xdotool("mousemove", grab.X + 40, grab.Y + 25)
+        Threading.Thread.Sleep(300)
+        Xdotool("mouseup", 1)
+        Assert.True(WaitFor(Function() F.Location = New Point(start.X + 40, start.Y + 25)), Run(Function() start.ToString & " -> " & F.Location.ToString))
+    End Sub
+
+    Private Sub Xdotool(ParamArray args() As Object)
+        Process.Start(New ProcessStartInfo("xdotool", String.Join(" ", args)) With {.UseShellExecute = False}).WaitForExit()
+    End Sub
+
+    <Fact>
+    Public Sub TheConfigurationDialogSetsAndKeepsTheWindowColour()
+        Post(Sub() F.ConfigurationMenu.PerformClick())
+        Dim dialog As Config = Nothing
+        Assert.True(WaitFor(Function()
+                                dialog = Application.OpenForms.OfType(Of Config).FirstOrDefault
+                                Return dialog IsNot Nothing AndAlso dialog.Visible
+                            End Function))
+        Run(Sub()
+                Assert.True(dialog.AutoColor.Checked)
+                dialog.AutoColor.Checked = False
+                Assert.Equal(Color.FromArgb(&HFFE9E9E9).ToArgb, F.BackColor.ToArgb)
+                Assert.True(dialog.ChgColoBtn.Enabled)
+            End Sub)
+        Post(Sub() dialog.ChgColoBtn.PerformClick())
+        Dim box As Form = Nothing
+        Assert.True(WaitFor(Function()
+                                box = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.GetType.Name = "DialogForm" AndAlso x.Visible)
+                                Return box IsNot Nothing
+                            End Function))
+        Dim colours As ColorDialog = CType(box.GetType.GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box), ColorDialog)
+        Run(Sub()
+                CType(GetType(ColorDialog).GetField("selectedColorPanel", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(colours), Panel).BackColor = Color.FromArgb(255, 10, 20, 30)
+                GetType(ColorDialog).GetMethod("OnClickOkButton", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(colours, {Nothing, EventArgs.Empty})
+            End Sub)
+        Assert.True(WaitFor(Function() F.BackColor.ToArgb = Color.FromArgb(255, 10, 20, 30).ToArgb))
+        Assert.Equal(CStr(Color.FromArgb(255, 10, 20, 30).ToArgb), Run(Function() F.LoadReg("WindowColor", "")))
+        CloseConsole()
+        Dim again As Form1 = StartWithConfs()
+        Assert.Equal(Color.FromArgb(255, 10, 20, 30).ToArgb, Run(Function() again.BackColor.ToArgb))
+    End Sub
+
+    <Fact>
+    Public Sub DiagnosticsListsTheAddressesThatAnswer()
+        ' Only inside the test run's own network namespace, where these addresses are this machine's.
+        Dim listeners As New List(Of TcpListener)
+        For Each a In {"192.168.1.1", "192.168.1.117", "192.168.1.118", "192.168.1.161"}
+            Dim l As New TcpListener(IPAddress.Parse(a), 80)
+            l.Start()
+            listeners.Add(l)
+        Next
+        Try
+            Run(Sub() F.TimeOut = 3000)
+            Post(Sub() F.DiagnosticsToolStripMenuItem.PerformClick())
+            Dim d As Diagnostic = Nothing
+            Assert.True(WaitFor(Function()
+                                    d = Application.OpenForms.OfType(Of Diagnostic).FirstOrDefault
+                                    Return d IsNot Nothing AndAlso d.Reload.Text = "Recommencer"
+                                End Function, 60))
+            Dim lines() As String = Run(Function() d.ListDiag.Items.Cast(Of String).ToArray)
+            Assert.True(lines.Contains("Routeur visible: OUI"), String.Join("|", lines))
+            Assert.Contains("Connection Internet visible: NON", lines)
+            Assert.Contains("Routeur visible: OUI", lines)
+            Assert.Contains("Bornes Wifi AP EXT Visibles: ,117,118.", lines)
+            Assert.Contains("Bornes Wifi CL EXT Visibles: Aucune", lines)
+            Assert.Contains("Bornes Wifi AP INT Visibles: 161.", lines)
+            Assert.Equal(24, Run(Function() d.DiagProgress.Value))
+            Run(Sub() d.Quitter.PerformClick())
+        Finally
+            For Each l In listeners
+                l.Stop()
+            Next
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheUpdateMenuStartsTheUpdaterBesideTheConsoleAndCloses()
+        Dim before As Integer() = Process.GetProcesses.Select(Function(p) p.Id).ToArray
+        Run(Sub() F.MiseAJourLansato5Menu.PerformClick())
+        Dim updater As Process = Nothing
+        Assert.True(WaitFor(Function()
+                                updater = Process.GetProcesses.FirstOrDefault(Function(p) Not before.Contains(p.Id) AndAlso File.Exists("/proc/" & p.Id & "/cmdline") AndAlso File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains("Lansato5Updater.exe"))
+                                Return updater IsNot Nothing
+                            End Function))
+        updater.Kill()
+        Assert.True(Run(Function() F.IsDisposed))
+    End Sub
+End Class
