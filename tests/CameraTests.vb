@@ -216,6 +216,33 @@ End Class
 ''' <summary>The rules the camera jobs rest on.</summary>
 Public Class CameraRuleTests
     <Fact>
+    Public Sub TheCheckerFindsCamerasOnTheLanByArpElseByTheirSerialPort()
+        ' Inside the test run's namespace, ARP knows 192.168.1.51 as 00:40:8c:12:34:56.
+        Reset()
+        File.WriteAllText(Path.Combine(Confs, "Site.in5"), ConfText("Site"))
+        Dim f As Form1 = StartWithConfs()
+        Dim wan As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 17001)
+        wan.Start()
+        Try
+            Run(Sub()
+                    For i As Integer = 1 To 3
+                        f.Ip(i) = "192.168.1.51"
+                        f.Dns(i) = "127.0.0.1"
+                        f.MacAdress(i) = If(i = 1, "00408C123456", "00408C000000")
+                        f.SerialPort(i) = If(i = 3, "17002", "17001")
+                    Next
+                    f.BackCamChecker.RunWorkerAsync()
+                End Sub)
+            Assert.True(WaitFor(Function() f.Endpoint(1) = "192.168.1.51" And f.Lan(1) And f.Endpoint(2) = "127.0.0.1" And Not f.Lan(2) And f.Endpoint(3) IsNot Nothing))
+            Assert.Equal("", Run(Function() f.Endpoint(3)))
+        Finally
+            wan.Stop()
+            Run(Sub() f.BackCamChecker = New ComponentModel.BackgroundWorker With {.WorkerSupportsCancellation = True})
+            CloseConsole()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TypesGiveTheirProtocolAndButtons()
         Reset()
         File.WriteAllText(Path.Combine(Confs, "Site.in5"), ConfText("Site"))
