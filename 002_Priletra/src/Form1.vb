@@ -15,7 +15,6 @@ Imports Windows7.Multitouch.WinForms
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    'INI FILE ACCESS FOR CAM INFO
     'FORM MOVEMENT
     ''' <summary>
     ''' Hit-test code for the caption area. Passed as wParam, it tells Windows the button went down
@@ -29,7 +28,6 @@ Partial Public Class Form1
     ''' </summary>
     Private Const WM_NCLBUTTONDOWN = &HA1
 
-    'GETS THE MAC ADRESS DONT MIND THIS
 
     'focus inits
     Private Declare Function SetFocus Lib "user32" (ByVal hwnd As Long) As Long
