@@ -12,15 +12,11 @@ Public Class NewEltavikPtzr
     Public Relais1 As Boolean
     Public Relais2 As Boolean
     Private Endpoint As String
-    Private SerialPort As String
     Private Vx As String
     Private WebPort As String
-    Private Protocol As String
     Private Login As String
     Private Pass As String
-    Private RelaisType As String
     Private Speed As Integer = 25
-    Private Connected As Boolean
     Private ReadOnly Commands As New BlockingCollection(Of String)
     Private Sender As Thread
 
@@ -34,23 +30,17 @@ Public Class NewEltavikPtzr
     ''' </summary>
     Public Sub Connect(ByVal Endpoint As String, ByVal SerialPort As String, ByVal Vx As String, ByVal WebPort As String, ByVal Protocol As String, ByVal Login As String, ByVal Pass As String, ByVal cutLight As Boolean, ByVal Relais As String)
         Me.Endpoint = Endpoint
-        Me.SerialPort = SerialPort
         Me.Vx = Vx
         Me.WebPort = WebPort
-        Me.Protocol = Protocol
         Me.Login = Login
         Me.Pass = Pass
-        RelaisType = Relais
         Relais1 = False
         Relais2 = False
         Dim ui As SynchronizationContext = SynchronizationContext.Current
         Dim link As String = Url("com/ptz.cgi", "info=1")
         ThreadPool.QueueUserWorkItem(Sub(o)
                                          Dim ok As Boolean = Send(link)
-                                         Dim report As SendOrPostCallback = Sub(x)
-                                                                                Connected = ok
-                                                                                RaiseEvent ConnectedChanged(ok)
-                                                                            End Sub
+                                         Dim report As SendOrPostCallback = Sub(x) RaiseEvent ConnectedChanged(ok)
                                          If ui Is Nothing Then report(Nothing) Else ui.Post(report, Nothing)
                                      End Sub)
         If cutLight Then Ptz("auxiliary=eclairageoff")
@@ -62,7 +52,6 @@ Public Class NewEltavikPtzr
     Public Sub Disconnect(ByVal SwitchOff As Boolean)
         If SwitchOff And Endpoint <> "" Then Ptz("auxiliary=arret")
         Endpoint = ""
-        Connected = False
         RaiseEvent ConnectedChanged(False)
     End Sub
 

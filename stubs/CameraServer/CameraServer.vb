@@ -24,10 +24,7 @@ Module CameraServer
             t.Start()
         Next
         Console.WriteLine("listening on 127.0.0.1:" & String.Join(",", args))
-        Do
-            Dim client As TcpClient = web.AcceptTcpClient()
-            Threading.ThreadPool.QueueUserWorkItem(Sub(o) Serve(client))
-        Loop
+        Listen(web, AddressOf Serve)
     End Sub
 
     Private Sub Serve(ByVal client As TcpClient)
@@ -35,18 +32,13 @@ Module CameraServer
             Using client
                 Dim stream As NetworkStream = client.GetStream()
                 Dim reader As New StreamReader(stream, Encoding.ASCII)
-                Dim request() As String = reader.ReadLine().Split(" "c)
+                Dim headers As Dictionary(Of String, String) = Nothing
+                Dim request() As String = ReadRequest(reader, headers)
                 Dim user As String = Nothing
-                Dim length As Integer = 0
-                Dim line As String = reader.ReadLine()
-                While line <> ""
-                    If line.StartsWith("Authorization: Basic ", StringComparison.OrdinalIgnoreCase) Then
-                        user = Encoding.UTF8.GetString(Convert.FromBase64String(line.Substring(21).Trim)).Split(":"c)(0)
-                    ElseIf line.StartsWith("Content-Length:", StringComparison.OrdinalIgnoreCase) Then
-                        length = CInt(line.Substring(15).Trim)
-                    End If
-                    line = reader.ReadLine()
-                End While
+                If headers.ContainsKey("Authorization") AndAlso headers("Authorization").StartsWith("Basic ", StringComparison.OrdinalIgnoreCase) Then
+                    user = Encoding.UTF8.GetString(Convert.FromBase64String(headers("Authorization").Substring(6).Trim)).Split(":"c)(0)
+                End If
+                Dim length As Integer = If(headers.ContainsKey("Content-Length"), CInt(headers("Content-Length")), 0)
                 If length > 0 Then reader.ReadBlock(New Char(length - 1) {}, 0, length)
                 Dim answer As String
                 If user Is Nothing Then

@@ -19,10 +19,7 @@ Module VendorServer
         Dim listener As New TcpListener(IPAddress.Loopback, CInt(args(0)))
         listener.Start()
         Console.WriteLine("listening on 127.0.0.1:" & args(0))
-        Do
-            Dim client As TcpClient = listener.AcceptTcpClient()
-            Threading.ThreadPool.QueueUserWorkItem(Sub(o) Serve(client))
-        Loop
+        Listen(listener, AddressOf Serve)
     End Sub
 
     Private Sub Serve(ByVal client As TcpClient)
@@ -30,13 +27,9 @@ Module VendorServer
             Using client
                 Dim stream As NetworkStream = client.GetStream()
                 Dim reader As New StreamReader(stream, Encoding.ASCII)
-                Dim target As String = reader.ReadLine().Split(" "c)(1)
-                Dim host As String = ""
-                Dim line As String = reader.ReadLine()
-                While line <> ""
-                    If line.StartsWith("Host:", StringComparison.OrdinalIgnoreCase) Then host = line.Substring(5).Trim
-                    line = reader.ReadLine()
-                End While
+                Dim headers As Dictionary(Of String, String) = Nothing
+                Dim target As String = ReadRequest(reader, headers)(1)
+                Dim host As String = If(headers.ContainsKey("Host"), headers("Host"), "")
                 Dim uri As New Uri(If(target.StartsWith("/"), "http://" & host & target, target))
                 Console.WriteLine(uri.Host & uri.PathAndQuery)
                 Dim body() As Byte = Answer(uri)
