@@ -164,7 +164,7 @@ Public Class CameraTests
             Post(Sub() CameraSet.Call(s.Form, "ShowCamInfo"))
             Dim info As ShowCamInfo = Nothing
             Assert.True(WaitFor(Function()
-                                    info = Application.OpenForms.OfType(Of ShowCamInfo).FirstOrDefault
+                                    info = OpenForms().OfType(Of ShowCamInfo).FirstOrDefault
                                     Return info IsNot Nothing AndAlso info.Visible
                                 End Function))
             Dim mac As String = Convert.ToBase64String(New Byte(31) {})

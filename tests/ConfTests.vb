@@ -20,20 +20,27 @@ Public Class ConfTests
     Private Function Downloader() As ConfDownaloader
         Dim d As ConfDownaloader = Nothing
         WaitFor(Function()
-                    d = Application.OpenForms.OfType(Of ConfDownaloader).FirstOrDefault
+                    d = OpenForms().OfType(Of ConfDownaloader).FirstOrDefault
                     Return d IsNot Nothing AndAlso d.Visible
                 End Function, 20)
         Assert.NotNull(d)
         Return d
     End Function
 
-    Private Function Download(ByVal login As String, ByVal pass As String, ByVal status As String) As ConfDownaloader
-        Dim d As ConfDownaloader = Downloader()
+    ''' <summary>Types the login and password into the downloader and presses Go.</summary>
+    Private Sub Submit(ByVal d As ConfDownaloader, ByVal login As String, ByVal pass As String)
+        ' Shown is not yet on screen: the button takes a press once it can be selected.
+        Assert.True(WaitFor(Function() d.OK_Button.CanSelect))
         Run(Sub()
                 d.IdentifiantText.Text = login
                 d.PassText.Text = pass
             End Sub)
         Post(Sub() d.OK_Button.PerformClick())
+    End Sub
+
+    Private Function Download(ByVal login As String, ByVal pass As String, ByVal status As String) As ConfDownaloader
+        Dim d As ConfDownaloader = Downloader()
+        Submit(d, login, pass)
         Assert.True(WaitFor(Function() d.Status.Text = status), Run(Function() d.Status.Text))
         Return d
     End Function
@@ -77,11 +84,7 @@ Public Class ConfTests
         Dim f = StartWithConfs()
         Post(Sub() f.NouveauIdentifiantWebMenu.PerformClick())
         Dim d = Downloader()
-        Run(Sub()
-                d.IdentifiantText.Text = "alice"
-                d.PassText.Text = "secret"
-            End Sub)
-        Post(Sub() d.OK_Button.PerformClick())
+        Submit(d, "alice", "secret")
         Dim asked As String = AnswerMsgBox(DialogResult.No)
         Assert.Equal("Ce fichier existe déja, voulez vous le remplacer?", asked)
         Assert.Contains("Ancien", File.ReadAllText(Path.Combine(Confs, "Site.in5")))

@@ -52,13 +52,13 @@ Public Module ConsoleState
     ''' <summary>Closes the open windows from the top down, so each modal box ends its own loop.</summary>
     Public Sub CloseConsole()
         For i As Integer = 1 To 30
-            Dim top As Form = Run(Function() Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso Not f.InvokeRequired))
+            Dim top As Form = Run(Function() OpenForms().LastOrDefault(Function(f) f.Visible AndAlso Not f.InvokeRequired))
             If top Is Nothing Then Exit For
             top.BeginInvoke(New MethodInvoker(AddressOf top.Close)).AsyncWaitHandle.WaitOne(2000)
             Thread.Sleep(100)
         Next
         Run(Sub()
-                For Each f In Application.OpenForms.Cast(Of Form).ToArray
+                For Each f In OpenForms().ToArray
                     If Not f.InvokeRequired Then f.Dispose()
                 Next
             End Sub)
@@ -81,7 +81,7 @@ Public Module ConsoleState
     Public Function MainForm() As Priletra.Form1
         Dim f As Priletra.Form1 = Nothing
         WaitFor(Function()
-                    f = Application.OpenForms.OfType(Of Priletra.Form1).FirstOrDefault
+                    f = OpenForms().OfType(Of Priletra.Form1).FirstOrDefault
                     Return f IsNot Nothing AndAlso f.Visible
                 End Function, 20)
         Return f

@@ -71,8 +71,17 @@ Public Module Ui
         Return False
     End Function
 
-    Public Function OpenForm(Of T As Form)() As T
-        Return Run(Function() Application.OpenForms.OfType(Of T).FirstOrDefault)
+    ''' <summary>
+    ''' The open forms of every thread, as a copy: the console started on a thread of its own may
+    ''' open or close one meanwhile.
+    ''' </summary>
+    Public Function OpenForms() As Form()
+        Do
+            Try
+                Return Application.OpenForms.Cast(Of Form).ToArray
+            Catch ex As InvalidOperationException
+            End Try
+        Loop
     End Function
 
     ''' <summary>
@@ -81,7 +90,7 @@ Public Module Ui
     Public Function AnswerMsgBox(Optional ByVal answer As DialogResult = DialogResult.OK, Optional ByVal seconds As Integer = 10) As String
         Dim box As Form = Nothing
         WaitFor(Function()
-                    box = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.GetType.Name = "MessageBoxForm" AndAlso f.Visible)
+                    box = OpenForms().LastOrDefault(Function(f) f.GetType.Name = "MessageBoxForm" AndAlso f.Visible)
                     Return box IsNot Nothing
                 End Function, seconds)
         If box Is Nothing Then Return Nothing
@@ -97,7 +106,7 @@ Public Module Ui
     Public Sub AnswerFileDialog(ByVal file As String)
         Dim box As Form = Nothing
         WaitFor(Function()
-                    box = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.GetType.Name = "DialogForm" AndAlso f.Visible)
+                    box = OpenForms().LastOrDefault(Function(f) f.GetType.Name = "DialogForm" AndAlso f.Visible)
                     Return box IsNot Nothing
                 End Function)
         Dim dialog As Object = box.GetType.GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)

@@ -135,7 +135,7 @@ Public Class WindowTests
         Post(Sub() F.ConfigurationMenu.PerformClick())
         Dim dialog As Config = Nothing
         Assert.True(WaitFor(Function()
-                                dialog = Application.OpenForms.OfType(Of Config).FirstOrDefault
+                                dialog = OpenForms().OfType(Of Config).FirstOrDefault
                                 Return dialog IsNot Nothing AndAlso dialog.Visible
                             End Function))
         Run(Sub()
@@ -147,7 +147,7 @@ Public Class WindowTests
         Post(Sub() dialog.ChgColoBtn.PerformClick())
         Dim box As Form = Nothing
         Assert.True(WaitFor(Function()
-                                box = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.GetType.Name = "DialogForm" AndAlso x.Visible)
+                                box = OpenForms().LastOrDefault(Function(x) x.GetType.Name = "DialogForm" AndAlso x.Visible)
                                 Return box IsNot Nothing
                             End Function))
         Dim colours As ColorDialog = CType(box.GetType.GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box), ColorDialog)
@@ -176,7 +176,7 @@ Public Class WindowTests
             Post(Sub() F.DiagnosticsToolStripMenuItem.PerformClick())
             Dim d As Diagnostic = Nothing
             Assert.True(WaitFor(Function()
-                                    d = Application.OpenForms.OfType(Of Diagnostic).FirstOrDefault
+                                    d = OpenForms().OfType(Of Diagnostic).FirstOrDefault
                                     Return d IsNot Nothing AndAlso d.Reload.Text = "Recommencer"
                                 End Function, 60))
             Dim lines() As String = Run(Function() d.ListDiag.Items.Cast(Of String).ToArray)
