@@ -41,7 +41,7 @@ Public Class ConfTests
     Private Function Download(ByVal login As String, ByVal pass As String, ByVal status As String) As ConfDownaloader
         Dim d As ConfDownaloader = Downloader()
         Submit(d, login, pass)
-        Assert.True(WaitFor(Function() d.Status.Text = status), Run(Function() d.Status.Text))
+        Assert.True(WaitFor(Function() d.Status.Text = status), Run(Function() d.Status.Text & " Go enabled: " & d.OK_Button.Enabled))
         Return d
     End Function
 

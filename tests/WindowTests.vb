@@ -67,9 +67,11 @@ Public Class WindowTests
         Assert.Equal("169", Run(Function() F.RatioLock))
         Assert.True(WaitFor(Function() Math.Abs(F.Width - w * 1.485) < 16 And F.Height = CInt((F.Width - 255) / 1.75 + 27)), Run(Function() w & " " & F.Size.ToString))
         [Call]("RatioLock_MU")
-        Run(Sub() F.Height = 600)
         Assert.Equal("False", Run(Function() F.RatioLock))
-        Assert.Equal(600, Run(Function() F.Height))
+        ' Unlocked, a height set stays: set once the window manager has answered the last resize.
+        Threading.Thread.Sleep(500)
+        Run(Sub() F.Height = 600)
+        Assert.True(WaitFor(Function() F.Height = 600))
         [Call]("RatioLock_MU")
         Assert.Equal("43", Run(Function() F.RatioLock))
     End Sub
