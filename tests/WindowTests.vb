@@ -199,6 +199,7 @@ Public Class WindowTests
 
     <Fact>
     Public Sub TheUpdateMenuStartsTheUpdaterBesideTheConsoleAndCloses()
+        File.WriteAllText(Path.Combine(VendorFolder, "version.txt"), "9.9.9.9")
         Dim before As Integer() = Process.GetProcesses.Select(Function(p) p.Id).ToArray
         Run(Sub() F.MiseAJourLansato5Menu.PerformClick())
         Dim updater As Process = Nothing
@@ -206,7 +207,44 @@ Public Class WindowTests
                                 updater = Process.GetProcesses.FirstOrDefault(Function(p) Not before.Contains(p.Id) AndAlso File.Exists("/proc/" & p.Id & "/cmdline") AndAlso File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains("Lansato5Updater.exe"))
                                 Return updater IsNot Nothing
                             End Function))
-        updater.Kill()
         Assert.True(Run(Function() F.IsDisposed))
+        Threading.Thread.Sleep(4000)
+        Try
+            Assert.False(updater.HasExited)
+            ' Its window shows what the same window shown here, away from it, shows: the installed version.
+            Dim here As Lansato4Updater.Form1 = Run(Function()
+                                                        Dim u As Lansato4Updater.Form1 = Lansato4Updater.My.MyProject.Forms.Form1
+                                                        u.Show()
+                                                        u.Location = New Point(600, 600)
+                                                        Return u
+                                                    End Function)
+            Threading.Thread.Sleep(1000)
+            Assert.Equal(FileVersionInfo.GetVersionInfo(Path.Combine(Folder, "Lansato 5.exe")).FileVersion, Run(Function() here.verinst.Text))
+            ' The label's place from the window's outer corner, title bar included.
+            Dim label As Rectangle = Run(Function() New Rectangle(here.verinst.Location + CType(here.PointToScreen(Point.Empty), Size) - CType(here.Location, Size), here.verinst.Size))
+            Dim expected As String = Pixels(Run(Function() here.Location), label)
+            Run(Sub() here.Dispose())
+            Dim geometry As New Process With {.StartInfo = New ProcessStartInfo("xdotool", "search --name ""logiciel Exemplar Priletra"" getwindowgeometry --shell") With {.UseShellExecute = False, .RedirectStandardOutput = True}}
+            geometry.Start()
+            Dim values = geometry.StandardOutput.ReadToEnd.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) l.Split("="c)).ToDictionary(Function(kv) kv(0), Function(kv) CInt(kv(1)))
+            Assert.Equal(expected, Pixels(New Point(values("X"), values("Y")), label))
+        Finally
+            If Not updater.HasExited Then updater.Kill()
+        End Try
     End Sub
+
+    Private Function Pixels(ByVal window As Point, ByVal area As Rectangle) As String
+        Using shot As New Bitmap(area.Width, area.Height)
+            Using g As Graphics = Graphics.FromImage(shot)
+                g.CopyFromScreen(window + CType(area.Location, Size), Point.Empty, area.Size)
+            End Using
+            Dim all As New Text.StringBuilder
+            For y As Integer = 0 To area.Height - 1
+                For x As Integer = 0 To area.Width - 1
+                    all.Append(shot.GetPixel(x, y).ToArgb.ToString("X8"))
+                Next
+            Next
+            Return all.ToString
+        End Using
+    End Function
 End Class

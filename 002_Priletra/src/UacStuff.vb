@@ -7,9 +7,10 @@ Public Class UacStuff
     End Function
 
     ''' <summary>
-    ''' Starts the program with the "runas" verb; with wait, returns once it has exited.
+    ''' Starts the program from its own folder with the "runas" verb; with wait, returns once it has exited.
     ''' </summary>
     Public Shared Sub RunAsAdmin(ByVal path As String, ByVal wait As Boolean, ByVal args As String)
+        path = path.Replace("\"c, IO.Path.DirectorySeparatorChar)
         Dim psi As New ProcessStartInfo(path, args)
         psi.Verb = "runas"
         psi.UseShellExecute = True
