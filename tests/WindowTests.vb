@@ -233,6 +233,38 @@ Public Class WindowTests
         End Try
     End Sub
 
+    Private Declare Function dup Lib "libc" (ByVal fd As Integer) As Integer
+    Private Declare Function dup2 Lib "libc" (ByVal fd As Integer, ByVal fd2 As Integer) As Integer
+
+    ''' <summary>The line the menu's program (the Explorer stand-in) prints on this process's output.</summary>
+    Private Function HandedOver(ByVal menu As ToolStripMenuItem) As String
+        Dim capture As String = Path.GetTempFileName
+        Dim saved As Integer = dup(1)
+        Using output As New FileStream(capture, FileMode.Open)
+            dup2(output.SafeFileHandle.DangerousGetHandle.ToInt32, 1)
+            Try
+                Run(Sub() menu.PerformClick())
+                WaitFor(Function() New FileInfo(capture).Length > 0)
+            Finally
+                dup2(saved, 1)
+            End Try
+        End Using
+        Return File.ReadAllText(capture).Trim
+    End Function
+
+    <Fact>
+    Public Sub TheManualGoesToExplorerAsTheFileBesideTheExeElseItsUrl()
+        Dim manual As String = Path.Combine(Folder, "manuelin6.pdf")
+        File.WriteAllText(manual, "")
+        Try
+            Assert.Equal(Folder & "\manuelin6.pdf", HandedOver(F.ManuelMenu))
+        Finally
+            File.Delete(manual)
+        End Try
+        Assert.Equal("http://support.vendor.example/manuelin6.pdf", HandedOver(F.ManuelMenu))
+        Assert.True(Run(Function() F.Visible And Not F.IsDisposed))
+    End Sub
+
     Private Function Pixels(ByVal window As Point, ByVal area As Rectangle) As String
         Using shot As New Bitmap(area.Width, area.Height)
             Using g As Graphics = Graphics.FromImage(shot)
