@@ -57,13 +57,14 @@ Public Class ConfTests
         Assert.True(File.Exists(Path.Combine(Confs, "Site_Nord.in5")))
         Assert.False(File.Exists(Path.Combine(Confs, "NewConf.in5")))
         Assert.Equal(100, Run(Function() d.ProgressBaW.Value))
-        ' Closed, the downloader hands back to the console, which shows the new list (if the
-        ' folder watcher listed it first, it is selected and its licence refused).
+        ' Closed, the downloader hands back to the console: the folder watcher has listed the new
+        ' conf, which is selected and its licence refused.
         Post(Sub() d.QuitterBtn.PerformClick())
         Assert.True(WaitFor(Function() Not d.Visible), "downloader still open")
-        AnswerMsgBox(seconds:=3)
+        Assert.Equal(NoLicence, AnswerMsgBox())
         Assert.True(WaitFor(Function() f.Visible, 15), "console not shown")
         Assert.Equal({"Site_Nord"}, Listed(f))
+        Assert.Equal("Site Nord", Run(Function() f.CurrentIdentifiant))
     End Sub
 
     <Fact>
@@ -157,6 +158,27 @@ Public Class ConfTests
         Assert.Equal({"Nord", "Nordest"}, Listed(f).OrderBy(Function(n) n).ToArray)
         Run(Sub() f.Search.Text = "")
         Assert.Equal(3, Listed(f).Length)
+    End Sub
+
+    <Fact>
+    Public Sub AConfWrittenWhileRunningIsListedAndItsRowPickedWithTheMouse()
+        File.WriteAllText(Path.Combine(Confs, "Bureau.in5"), ConfText("Bureau"))
+        Dim f = StartWithConfs()
+        File.WriteAllText(Path.Combine(Confs, "Maison_Alpha.in5"), ConfText("Maison Alpha"))
+        Assert.True(WaitFor(Function() f.IdentifiantList.Items.Contains("Maison_Alpha")))
+        Run(Sub() CameraSet.Call(f, "IdentifiantProgress_Mouseup", f.IdentifiantProgress, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
+        Run(Sub() f.Search.Text = "mai")
+        Assert.Equal({"Maison_Alpha"}, Listed(f))
+        ' The row lies inside the list, below the search box.
+        Dim row As Rectangle = Run(Function() f.IdentifiantList.GetItemRectangle(0))
+        Run(Sub()
+                Assert.True(f.IdentifiantList.ClientRectangle.Contains(row))
+                Assert.True(f.IdentifiantList.Top + row.Top >= f.Search.Bottom)
+            End Sub)
+        Dim at As Point = Run(Function() f.IdentifiantList.PointToScreen(New Point(row.X + 10, row.Y + row.Height \ 2)))
+        Process.Start(New ProcessStartInfo("xdotool", "mousemove " & at.X & " " & at.Y & " click 1") With {.UseShellExecute = False}).WaitForExit()
+        Assert.Equal(NoLicence, AnswerMsgBox())
+        Assert.Equal("Maison Alpha", Run(Function() f.CurrentIdentifiant))
     End Sub
 
     <Fact>

@@ -335,7 +335,7 @@ Partial Public Class Form1
         End If
         ' This is set only after the Confs folder exists, because FileSystemWatcher.Path throws
         ' for a directory that is missing.
-        FileSystemWatch.Path = Application.StartupPath & "\Confs"
+        FileSystemWatch.Path = (Application.StartupPath & "\Confs").Replace("\", IO.Path.DirectorySeparatorChar)
         ' Both players always get the same renderer flag and the same decoding modes.
         Dim renderflag = &H10000
         If LoadReg("DirectXNeuf", "True") = False Then renderflag = 0
