@@ -211,6 +211,21 @@ Public Class CameraTests
             Assert.Equal(1, Run(Function() s.Form.CamNr))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ClosingSwitchesTheCameraOffAndKeepsTheSoundForTheNextStart()
+        ' The close ends the process that runs the console while its camera checker is busy, so the
+        ' console runs in processes of its own (this program's Main) against a stand-in of this test.
+        Reset()
+        CameraSet.NextPort += 10
+        Using cam As New CameraStandIn(CameraSet.NextPort)
+            Dim program As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Folder, "Tests.exe") & """ " & cam.WebPort) With {.UseShellExecute = False})
+            Assert.True(program.WaitForExit(60000))
+            Assert.True(cam.Received("/axis-cgi/com/ptz.cgi", "auxiliary=arret"))
+        End Using
+        Dim nextStart As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Folder, "Tests.exe") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Assert.Contains("Site Site 7 9 True", nextStart.StandardOutput.ReadToEnd)
+    End Sub
 End Class
 
 ''' <summary>The rules the camera jobs rest on.</summary>

@@ -7,9 +7,12 @@ Public Class CameraStandIn
     Public ReadOnly Lines As New List(Of String)
     Private ReadOnly Server As Process
     Public ReadOnly WebPort, RtpPort, SerialPort As Integer
+    ''' <summary>Set in a console run as a program of its own: the stand-in servers are the calling test's.</summary>
+    Public Shared Elsewhere As Boolean
 
     Public Sub New(ByVal web As Integer)
         WebPort = web : RtpPort = web + 1 : SerialPort = web + 2
+        If Elsewhere Then Exit Sub
         Server = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Folder, "stubs", "CameraServer.exe") & """ " & WebPort & " " & RtpPort & " " & SerialPort) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         AddHandler Server.OutputDataReceived, Sub(s, e)
                                                   If e.Data Is Nothing Then Exit Sub
@@ -54,7 +57,7 @@ Public Class CameraSet
     Implements IDisposable
     Public ReadOnly Cams As New List(Of CameraStandIn)
     Public ReadOnly Form As Form1
-    Private Shared NextPort As Integer = 18000
+    Public Shared NextPort As Integer = 18000
 
     Public Sub New(ParamArray kinds() As String)
         Me.New(False, kinds)
@@ -148,3 +151,37 @@ Public Class CameraSet
         Next
     End Sub
 End Class
+
+''' <summary>
+''' Run as a program ("mono Tests.exe <web port>"): the console, with the calling test's camera
+''' stand-in at that port connected behind the licence check and its sound changed, is closed. The
+''' close ends this process. Without a port: the next start prints what it selected and found saved.
+''' </summary>
+Public Module ClosingConsole
+    Public Sub Main(ByVal args() As String)
+        CameraStandIn.Elsewhere = True
+        If args.Length = 0 Then
+            Dim f As Form1 = StartWithConfs()
+            Console.WriteLine(Run(Function() String.Join(" ", {f.CurrentIdentifiant}.Concat({"LastIdentifiant", "Volume", "VolumeMic", "Mute"}.Select(Function(k) f.LoadReg(k, ""))))))
+            ' An ordinary exit waits long on the threads the console's start leaves running.
+            Process.GetCurrentProcess.Kill()
+        End If
+        CameraSet.NextPort = CInt(args(0)) - 10
+        Dim s As New CameraSet("Dome/relais")
+        s.Click(1)
+        Assert.True(WaitFor(Function() s.Form.Percent = 100, 20))
+        Run(Sub()
+                s.Form.VolumeTrackBar.Value = 7
+                s.Form.VolumeMicTrackBar.Value = 9
+                CameraSet.Call(s.Form, "SoundMD")
+                CameraSet.Call(s.Form, "SoundMU")
+                Assert.True(s.Form.SoundObject.Mute)
+                ' Moves still queued for the camera go before its switch-off.
+                For i As Integer = 1 To 10
+                    CameraSet.Call(s.Form, "HautBtn_MouseDown")
+                    CameraSet.Call(s.Form, "HautBtn_MouseUp")
+                Next
+                s.Form.Close()
+            End Sub)
+    End Sub
+End Module

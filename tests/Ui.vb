@@ -36,6 +36,7 @@ Public Module Ui
         t.Start()
         ready.WaitOne()
         Marshal = created
+        If CameraStandIn.Elsewhere Then Exit Sub
         Directory.CreateDirectory(Path.Combine(VendorFolder, "confs"))
         ServerProcess = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Folder, "stubs", "VendorServer.exe") & """ " & VendorPort & " """ & VendorFolder & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() ServerProcess.Kill()

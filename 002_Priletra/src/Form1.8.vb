@@ -50,8 +50,9 @@ Partial Public Class Form1
         SaveReg("VolumeMic", VolumeMicTrackBar.Value)
         SaveReg("Mute", SoundObject.Mute)
         ' If the worker is still running here, the process is ended outright. Nothing after this
-        ' point in shutdown runs.
+        ' point in shutdown runs, so the saved settings are written to disk first.
         If BackCamChecker.IsBusy Then
+            My.Computer.Registry.CurrentUser.OpenSubKey("Software\Eltavik\Lansato5").Flush()
             'like it says.
             Process.GetCurrentProcess.Kill()
         End If

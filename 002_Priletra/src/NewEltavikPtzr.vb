@@ -18,6 +18,7 @@ Public Class NewEltavikPtzr
     Private Pass As String
     Private Speed As Integer = 25
     Private ReadOnly Commands As New BlockingCollection(Of String)
+    Private Pending As Integer
     Private Sender As Thread
 
     Public Sub SetSpeed(ByVal value As Integer)
@@ -47,10 +48,14 @@ Public Class NewEltavikPtzr
     End Sub
 
     ''' <summary>
-    ''' With SwitchOff, the camera is also switched off before the link is dropped.
+    ''' With SwitchOff, the camera is also switched off before the link is dropped: the switch-off,
+    ''' after the commands queued before it, has been sent when this returns.
     ''' </summary>
     Public Sub Disconnect(ByVal SwitchOff As Boolean)
-        If SwitchOff And Endpoint <> "" Then Ptz("auxiliary=arret")
+        If SwitchOff And Endpoint <> "" Then
+            Ptz("auxiliary=arret")
+            SpinWait.SpinUntil(Function() Pending = 0)
+        End If
         Endpoint = ""
         RaiseEvent ConnectedChanged(False)
     End Sub
@@ -72,11 +77,13 @@ Public Class NewEltavikPtzr
 
     Private Sub Queue(ByVal cgi As String, ByVal query As String)
         If Endpoint = "" Then Exit Sub
+        Interlocked.Increment(Pending)
         Commands.Add(Url(cgi, query))
         If Sender Is Nothing Then
             Sender = New Thread(Sub()
                                     For Each c As String In Commands.GetConsumingEnumerable
                                         Send(c)
+                                        Interlocked.Decrement(Pending)
                                     Next
                                 End Sub)
             Sender.IsBackground = True
