@@ -7,7 +7,8 @@ Public Class UacStuff
     End Function
 
     ''' <summary>
-    ''' Starts the program from its own folder with the "runas" verb; with wait, returns once it has exited.
+    ''' Starts the program from its own folder with the "runas" verb; with wait, returns once it has
+    ''' exited.
     ''' </summary>
     Public Shared Sub RunAsAdmin(ByVal path As String, ByVal wait As Boolean, ByVal args As String)
         path = path.Replace("\"c, IO.Path.DirectorySeparatorChar)
