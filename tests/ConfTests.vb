@@ -179,7 +179,7 @@ Public Class ConfTests
                 Assert.True(f.IdentifiantList.Top + row.Top >= f.Search.Bottom)
             End Sub)
         Dim at As Point = Run(Function() f.IdentifiantList.PointToScreen(New Point(row.X + 10, row.Y + row.Height \ 2)))
-        Process.Start(New ProcessStartInfo("xdotool", "mousemove " & at.X & " " & at.Y & " click 1") With {.UseShellExecute = False}).WaitForExit()
+        Xdotool("mousemove", at.X, at.Y, "click", 1)
         Assert.Equal(NoLicence, AnswerMsgBox())
         Assert.Equal("Maison Alpha", Run(Function() f.CurrentIdentifiant))
     End Sub

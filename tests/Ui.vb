@@ -118,6 +118,14 @@ Public Module Ui
                    End Sub)
     End Sub
 
+    ''' <summary>Runs xdotool (the pointer and the windows on the X display) and returns what it printed.</summary>
+    Public Function Xdotool(ParamArray args() As Object) As String
+        Dim p As Process = Process.Start(New ProcessStartInfo("xdotool", String.Join(" ", args)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim output As String = p.StandardOutput.ReadToEnd
+        p.WaitForExit()
+        Return output
+    End Function
+
     ''' <summary>Calls a private handler of a form on the UI thread.</summary>
     Public Sub Invoke(ByVal target As Object, ByVal name As String, ParamArray args() As Object)
         Run(Sub() target.GetType.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, args))

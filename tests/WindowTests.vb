@@ -128,10 +128,6 @@ Public Class WindowTests
         Assert.True(WaitFor(Function() F.Location = New Point(start.X + 40, start.Y + 25)), Run(Function() start.ToString & " -> " & F.Location.ToString))
     End Sub
 
-    Private Sub Xdotool(ParamArray args() As Object)
-        Process.Start(New ProcessStartInfo("xdotool", String.Join(" ", args)) With {.UseShellExecute = False}).WaitForExit()
-    End Sub
-
     <Fact>
     Public Sub TheConfigurationDialogSetsAndKeepsTheWindowColour()
         Post(Sub() F.ConfigurationMenu.PerformClick())
@@ -224,9 +220,7 @@ Public Class WindowTests
             Dim label As Rectangle = Run(Function() New Rectangle(here.verinst.Location + CType(here.PointToScreen(Point.Empty), Size) - CType(here.Location, Size), here.verinst.Size))
             Dim expected As String = Pixels(Run(Function() here.Location), label)
             Run(Sub() here.Dispose())
-            Dim geometry As New Process With {.StartInfo = New ProcessStartInfo("xdotool", "search --name ""logiciel Exemplar Priletra"" getwindowgeometry --shell") With {.UseShellExecute = False, .RedirectStandardOutput = True}}
-            geometry.Start()
-            Dim values = geometry.StandardOutput.ReadToEnd.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) l.Split("="c)).ToDictionary(Function(kv) kv(0), Function(kv) CInt(kv(1)))
+            Dim values = Xdotool("search", "--name", """logiciel Exemplar Priletra""", "getwindowgeometry", "--shell").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) l.Split("="c)).ToDictionary(Function(kv) kv(0), Function(kv) CInt(kv(1)))
             Assert.Equal(expected, Pixels(New Point(values("X"), values("Y")), label))
         Finally
             If Not updater.HasExited Then updater.Kill()
