@@ -162,11 +162,8 @@ Public Class CameraTests
             Assert.True(s.Cams(0).Received("/axis-cgi/admin/restart.cgi"))
             Assert.False(s.Cams(0).Received(0, "arret"))
             Post(Sub() CameraSet.Call(s.Form, "ShowCamInfo"))
-            Dim info As ShowCamInfo = Nothing
-            Assert.True(WaitFor(Function()
-                                    info = OpenForms().OfType(Of ShowCamInfo).FirstOrDefault
-                                    Return info IsNot Nothing AndAlso info.Visible
-                                End Function))
+            Dim info As ShowCamInfo = Opened(Function(x) TypeOf x Is ShowCamInfo)
+            Assert.NotNull(info)
             Dim mac As String = Convert.ToBase64String(New Byte(31) {})
             Run(Sub()
                     info.Mod_Btn.PerformClick()

@@ -18,11 +18,7 @@ Public Class ConfTests
     End Sub
 
     Private Function Downloader() As ConfDownaloader
-        Dim d As ConfDownaloader = Nothing
-        WaitFor(Function()
-                    d = OpenForms().OfType(Of ConfDownaloader).FirstOrDefault
-                    Return d IsNot Nothing AndAlso d.Visible
-                End Function, 20)
+        Dim d As ConfDownaloader = Opened(Function(x) TypeOf x Is ConfDownaloader, 20)
         Assert.NotNull(d)
         Return d
     End Function

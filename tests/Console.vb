@@ -79,12 +79,7 @@ Public Module ConsoleState
     End Function
 
     Public Function MainForm() As Priletra.Form1
-        Dim f As Priletra.Form1 = Nothing
-        WaitFor(Function()
-                    f = OpenForms().OfType(Of Priletra.Form1).FirstOrDefault
-                    Return f IsNot Nothing AndAlso f.Visible
-                End Function, 20)
-        Return f
+        Return Opened(Function(x) TypeOf x Is Priletra.Form1, 20)
     End Function
 End Module
 

@@ -85,15 +85,21 @@ Public Module Ui
         Loop
     End Function
 
+    ''' <summary>Waits for the last visible open form that matches and returns it (Nothing if none came).</summary>
+    Public Function Opened(ByVal match As Func(Of Form, Boolean), Optional ByVal seconds As Integer = 10) As Form
+        Dim found As Form = Nothing
+        WaitFor(Function()
+                    found = OpenForms().LastOrDefault(Function(f) f.Visible AndAlso match(f))
+                    Return found IsNot Nothing
+                End Function, seconds)
+        Return found
+    End Function
+
     ''' <summary>
     ''' Waits for the next message box, answers it and returns its text (Nothing if none came).
     ''' </summary>
     Public Function AnswerMsgBox(Optional ByVal answer As DialogResult = DialogResult.OK, Optional ByVal seconds As Integer = 10) As String
-        Dim box As Form = Nothing
-        WaitFor(Function()
-                    box = OpenForms().LastOrDefault(Function(f) f.GetType.Name = "MessageBoxForm" AndAlso f.Visible)
-                    Return box IsNot Nothing
-                End Function, seconds)
+        Dim box As Form = Opened(Function(f) f.GetType.Name = "MessageBoxForm", seconds)
         If box Is Nothing Then Return Nothing
         Dim text As String = CStr(box.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
         box.Invoke(Sub()
@@ -105,11 +111,7 @@ Public Module Ui
 
     ''' <summary>Waits for the next file dialog and opens the given path with it.</summary>
     Public Sub AnswerFileDialog(ByVal file As String)
-        Dim box As Form = Nothing
-        WaitFor(Function()
-                    box = OpenForms().LastOrDefault(Function(f) f.GetType.Name = "DialogForm" AndAlso f.Visible)
-                    Return box IsNot Nothing
-                End Function)
+        Dim box As Form = Opened(Function(f) f.GetType.Name = "DialogForm")
         Dim dialog As Object = box.GetType.GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)
         Dim t As Type = GetType(FileDialog)
         box.Invoke(Sub()
@@ -125,9 +127,4 @@ Public Module Ui
         p.WaitForExit()
         Return output
     End Function
-
-    ''' <summary>Calls a private handler of a form on the UI thread.</summary>
-    Public Sub Invoke(ByVal target As Object, ByVal name As String, ParamArray args() As Object)
-        Run(Sub() target.GetType.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, args))
-    End Sub
 End Module

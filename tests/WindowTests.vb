@@ -131,11 +131,8 @@ Public Class WindowTests
     <Fact>
     Public Sub TheConfigurationDialogSetsAndKeepsTheWindowColour()
         Post(Sub() F.ConfigurationMenu.PerformClick())
-        Dim dialog As Config = Nothing
-        Assert.True(WaitFor(Function()
-                                dialog = OpenForms().OfType(Of Config).FirstOrDefault
-                                Return dialog IsNot Nothing AndAlso dialog.Visible
-                            End Function))
+        Dim dialog As Config = Opened(Function(x) TypeOf x Is Config)
+        Assert.NotNull(dialog)
         Run(Sub()
                 Assert.True(dialog.AutoColor.Checked)
                 dialog.AutoColor.Checked = False
@@ -143,11 +140,8 @@ Public Class WindowTests
                 Assert.True(dialog.ChgColoBtn.Enabled)
             End Sub)
         Post(Sub() dialog.ChgColoBtn.PerformClick())
-        Dim box As Form = Nothing
-        Assert.True(WaitFor(Function()
-                                box = OpenForms().LastOrDefault(Function(x) x.GetType.Name = "DialogForm" AndAlso x.Visible)
-                                Return box IsNot Nothing
-                            End Function))
+        Dim box As Form = Opened(Function(x) x.GetType.Name = "DialogForm")
+        Assert.NotNull(box)
         Dim colours As ColorDialog = CType(box.GetType.GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box), ColorDialog)
         Run(Sub()
                 CType(GetType(ColorDialog).GetField("selectedColorPanel", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(colours), Panel).BackColor = Color.FromArgb(255, 10, 20, 30)
@@ -180,7 +174,6 @@ Public Class WindowTests
             Dim lines() As String = Run(Function() d.ListDiag.Items.Cast(Of String).ToArray)
             Assert.True(lines.Contains("Routeur visible: OUI"), String.Join("|", lines))
             Assert.Contains("Connection Internet visible: NON", lines)
-            Assert.Contains("Routeur visible: OUI", lines)
             Assert.Contains("Bornes Wifi AP EXT Visibles: ,117,118.", lines)
             Assert.Contains("Bornes Wifi CL EXT Visibles: Aucune", lines)
             Assert.Contains("Bornes Wifi AP INT Visibles: 161.", lines)
