@@ -396,6 +396,8 @@ Partial Public Class Form1
             ' afterwards because the dialog may have added entries. If it is still empty, nothing
             ' is selected.
             ConfDownaloader.ShowDialog()
+            ' The downloader moves its file into place, which raises no Changed for the watcher.
+            PopulateIdentifiant()
             If IdentifiantList.Items.Count > 0 Then
 
                 IdentifiantList.SelectedIndex = 0
