@@ -57,8 +57,10 @@ Public Module ConsoleState
             top.BeginInvoke(New MethodInvoker(AddressOf top.Close)).AsyncWaitHandle.WaitOne(2000)
             Thread.Sleep(100)
         Next
+        Dim boxes() As Form = Answered.ToArray
+        Answered.Clear()
         Run(Sub()
-                For Each f In OpenForms().ToArray
+                For Each f In OpenForms().Concat(boxes)
                     If Not f.InvokeRequired Then f.Dispose()
                 Next
             End Sub)

@@ -98,6 +98,12 @@ Public Module Ui
     ''' <summary>
     ''' Waits for the next message box, answers it and returns its text (Nothing if none came).
     ''' </summary>
+    ''' <summary>
+    ''' The boxes answered, for CloseConsole to dispose once their loops have ended: left to the
+    ''' finalizers at exit, a box lays out its owner, whose fonts may be gone by then (Mono).
+    ''' </summary>
+    Public ReadOnly Answered As New List(Of Form)
+
     Public Function AnswerMsgBox(Optional ByVal answer As DialogResult = DialogResult.OK, Optional ByVal seconds As Integer = 10) As String
         Dim box As Form = Opened(Function(f) f.GetType.Name = "MessageBoxForm", seconds)
         If box Is Nothing Then Return Nothing
@@ -106,6 +112,7 @@ Public Module Ui
                        box.DialogResult = answer
                        box.Close()
                    End Sub)
+        Answered.Add(box)
         Return text
     End Function
 
