@@ -223,6 +223,31 @@ Public Class CameraTests
         Dim nextStart As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Folder, "Tests.exe") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Assert.Contains("Site Site 7 9 True", nextStart.StandardOutput.ReadToEnd)
     End Sub
+
+    <Fact>
+    Public Sub AnOrdinaryCloseHasTheSettingsOnDiskRightAfterIt()
+        ' Without cameras the checker is idle: the close does not end the process, and Mono writes
+        ' a changed key to disk only some seconds later, or at the process's end.
+        Reset()
+        File.WriteAllText(Path.Combine(Confs, "Autre.in5"), ConfText("Autre"))
+        File.WriteAllText(Path.Combine(Confs, "Site.in5"), ConfText("Site"))
+        Dim f As Form1 = StartWithConfs()
+        Post(Sub() f.IdentifiantList.SelectedItem = "Site")
+        Assert.Equal("Aucune Licence pour Lansato 6 dans cet identifiant.", AnswerMsgBox())
+        Run(Sub()
+                f.VolumeTrackBar.Value = 7
+                f.VolumeMicTrackBar.Value = 9
+                CameraSet.Call(f, "SoundMD")
+                CameraSet.Call(f, "SoundMU")
+                f.Close()
+            End Sub)
+        Dim saved As String = File.ReadAllText(Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".mono/registry/CurrentUser/software/eltavik/lansato5/values.xml")).Replace(vbLf, " ")
+        For Each v In {"LastIdentifiant=Site", "Volume=7", "VolumeMic=9", "Mute=True"}
+            Dim kv() As String = v.Split("="c)
+            Assert.Contains("name=""" & kv(0) & """ type=""string"">" & kv(1) & "<", saved)
+        Next
+        CloseConsole()
+    End Sub
 End Class
 
 ''' <summary>The rules the camera jobs rest on.</summary>

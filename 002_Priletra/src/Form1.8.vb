@@ -49,10 +49,12 @@ Partial Public Class Form1
         SaveReg("Volume", VolumeTrackBar.Value)
         SaveReg("VolumeMic", VolumeMicTrackBar.Value)
         SaveReg("Mute", SoundObject.Mute)
+        ' The saved settings are written to disk here, on both paths below: neither the kill nor
+        ' the end of the process is sure to write them.
+        My.Computer.Registry.CurrentUser.OpenSubKey("Software\Eltavik\Lansato5").Flush()
         ' If the worker is still running here, the process is ended outright. Nothing after this
-        ' point in shutdown runs, so the saved settings are written to disk first.
+        ' point in shutdown runs.
         If BackCamChecker.IsBusy Then
-            My.Computer.Registry.CurrentUser.OpenSubKey("Software\Eltavik\Lansato5").Flush()
             'like it says.
             Process.GetCurrentProcess.Kill()
         End If
