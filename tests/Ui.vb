@@ -96,14 +96,14 @@ Public Module Ui
     End Function
 
     ''' <summary>
-    ''' Waits for the next message box, answers it and returns its text (Nothing if none came).
-    ''' </summary>
-    ''' <summary>
     ''' The boxes answered, for CloseConsole to dispose once their loops have ended: left to the
     ''' finalizers at exit, a box lays out its owner, whose fonts may be gone by then (Mono).
     ''' </summary>
     Public ReadOnly Answered As New List(Of Form)
 
+    ''' <summary>
+    ''' Waits for the next message box, answers it and returns its text (Nothing if none came).
+    ''' </summary>
     Public Function AnswerMsgBox(Optional ByVal answer As DialogResult = DialogResult.OK, Optional ByVal seconds As Integer = 10) As String
         Dim box As Form = Opened(Function(f) f.GetType.Name = "MessageBoxForm", seconds)
         If box Is Nothing Then Return Nothing
