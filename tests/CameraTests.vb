@@ -235,10 +235,7 @@ Public Class CameraTests
         Post(Sub() f.IdentifiantList.SelectedItem = "Site")
         Assert.Equal("Aucune Licence pour Lansato 6 dans cet identifiant.", AnswerMsgBox())
         Run(Sub()
-                f.VolumeTrackBar.Value = 7
-                f.VolumeMicTrackBar.Value = 9
-                CameraSet.Call(f, "SoundMD")
-                CameraSet.Call(f, "SoundMU")
+                ChangeSound(f)
                 f.Close()
             End Sub)
         Dim saved As String = File.ReadAllText(Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".mono/registry/CurrentUser/software/eltavik/lansato5/values.xml")).Replace(vbLf, " ")

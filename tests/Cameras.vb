@@ -171,10 +171,7 @@ Public Module ClosingConsole
         s.Click(1)
         Assert.True(WaitFor(Function() s.Form.Percent = 100, 20))
         Run(Sub()
-                s.Form.VolumeTrackBar.Value = 7
-                s.Form.VolumeMicTrackBar.Value = 9
-                CameraSet.Call(s.Form, "SoundMD")
-                CameraSet.Call(s.Form, "SoundMU")
+                ChangeSound(s.Form)
                 Assert.True(s.Form.SoundObject.Mute)
                 ' Moves still queued for the camera go before its switch-off.
                 For i As Integer = 1 To 10

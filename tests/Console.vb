@@ -66,6 +66,14 @@ Public Module ConsoleState
             End Sub)
     End Sub
 
+    ''' <summary>On the UI thread: volume 7, microphone 9, and the sound button pressed to mute.</summary>
+    Public Sub ChangeSound(ByVal f As Priletra.Form1)
+        f.VolumeTrackBar.Value = 7
+        f.VolumeMicTrackBar.Value = 9
+        CameraSet.Call(f, "SoundMD")
+        CameraSet.Call(f, "SoundMU")
+    End Sub
+
     Public Sub ServeConf(ByVal login As String, ByVal pass As String, ByVal text As String)
         Directory.CreateDirectory(Path.Combine(VendorFolder, "confs", login))
         File.WriteAllText(Path.Combine(VendorFolder, "confs", login, pass & ".in5"), text)
