@@ -45,6 +45,20 @@ Public Class UpdaterTests
     End Sub
 
     <Fact>
+    Public Sub AnUnreachableServerIsACriticalProblemToo()
+        Dim proxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
+        ' Nothing listens on port 1: the update server cannot be reached.
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:1")
+        Try
+            Dim f = Start("9.9.9.9")
+            Assert.Equal("Problème critique / Pas d'internet...", f.Status.Text)
+            Assert.False(f.install.Enabled)
+        Finally
+            Net.WebRequest.DefaultWebProxy = proxy
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub InstallRefusesWhileTheConsoleRuns()
         Dim f = Start("9.9.9.9")
         ConsoleState.Reset()
@@ -92,6 +106,15 @@ Public Class UpdaterTests
             File.Delete(Path.Combine(Folder, "update_a.txt"))
             File.Delete(Path.Combine(Folder, "update_b.txt"))
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub AFailedDownloadExtractsNothingAndGivesTheButtonsBack()
+        File.Delete(Path.Combine(VendorFolder, "update.zip"))
+        Dim f = Start("9.9.9.9")
+        Run(Sub() f.install.PerformClick())
+        Assert.True(WaitFor(Function() f.Status.Text = "Problème critique / Pas d'internet..."), Run(Function() f.Status.Text))
+        Assert.True(Run(Function() f.install.Enabled And f.Quit.Enabled))
     End Sub
 
     <Fact>

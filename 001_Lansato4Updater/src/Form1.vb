@@ -19,15 +19,20 @@ Public Class Form1
 
         Dim WC As New WebClient
 
-        verdispo.Text = WC.DownloadString("http://support.exemplar.example/upd/lansato5")
+        ' Unreachable, the server leaves the offered version empty: the no-internet branch below.
+        Try
+            verdispo.Text = WC.DownloadString("http://support.exemplar.example/upd/lansato5")
+        Catch ex As WebException
+        End Try
         If (verdispo.Text) <> "" Then
 
-            If verdispo.Text > verinst.text Then
+            ' Compared part by part as numbers, so 1.10 is newer than 1.9.
+            If New Version(verdispo.Text) > New Version(verinst.Text) Then
                 Status.text = "Vous pouvez installer la mise à jour..."
-            ElseIf verdispo.Text = verinst.text Then
+            ElseIf New Version(verdispo.Text) = New Version(verinst.Text) Then
                 Status.text = "Priletra est à jour!"
                 If IsRunning("priletra_inst_fr") Then Application.Exit()
-            ElseIf verdispo.text < verinst.text Then
+            ElseIf New Version(verdispo.Text) < New Version(verinst.Text) Then
                 Status.text = "Votre version est supérieure... Vous semblez jouir de certains privilèges!"
             End If
         Else
@@ -64,7 +69,13 @@ Public Class Form1
 
 
     Private Sub ProgressFinished(ByVal sender As Object, ByVal e As AsyncCompletedEventArgs) Handles DownloadClient.DownloadFileCompleted
-        If Etape = 1 Then
+        ' A failed download extracts nothing: the buttons come back for another try, from the start.
+        If e.Error IsNot Nothing Then
+            Status.Text = "Problème critique / Pas d'internet..."
+            Quit.Enabled = True
+            install.Enabled = True
+            Etape = 1
+        ElseIf Etape = 1 Then
             Status.Text = "Téléchargement Priletra terminé"
             ' extraction de Update.ZIP
             Dim FastZip As New FastZip
