@@ -75,6 +75,23 @@ Public Class ConfTests
     End Sub
 
     <Fact>
+    Public Sub AFailedDownloadGivesTheButtonsBack()
+        ShowConsole()
+        Dim d = Downloader()
+        Dim proxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
+        ' Nothing listens on port 1: the configuration server cannot be reached.
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:1")
+        Try
+            Submit(d, "alice", "secret")
+            Assert.True(WaitFor(Function() d.Status.Text = "Connectivité internet inexistante"), Run(Function() d.Status.Text))
+        Finally
+            Net.WebRequest.DefaultWebProxy = proxy
+        End Try
+        Assert.True(Run(Function() d.OK_Button.Enabled And d.QuitterBtn.Enabled))
+        Assert.Empty(Directory.GetFiles(Confs))
+    End Sub
+
+    <Fact>
     Public Sub DownloadAsksBeforeReplacingAnExistingConf()
         File.WriteAllText(Path.Combine(Confs, "Site.in5"), ConfText("Ancien"))
         ServeConf("alice", "secret", ConfText("Site"))
@@ -124,6 +141,15 @@ Public Class ConfTests
         AnswerFileDialog(source)
         ' The folder watcher has filled the list again: the overwritten conf is selected anew.
         Assert.True(WaitFor(Function() f.IdentifiantList.SelectedItem Is Nothing))
+        Assert.Equal("Le Fichier Existe Déja, Voulez vous l'écraser?", AnswerMsgBox(DialogResult.Yes))
+        Assert.Equal(NoLicence, AnswerMsgBox())
+        ' Overwritten while it is the conf selected, it is loaded again too.
+        Assert.True(WaitFor(Function() f.IdentifiantList.SelectedItem Is Nothing))
+        Threading.Thread.Sleep(500)
+        Post(Sub() f.IdentifiantList.SelectedItem = "Import")
+        Assert.Equal(NoLicence, AnswerMsgBox())
+        Post(Sub() f.MAJIdentifiantFichierMenu.PerformClick())
+        AnswerFileDialog(source)
         Assert.Equal("Le Fichier Existe Déja, Voulez vous l'écraser?", AnswerMsgBox(DialogResult.Yes))
         Assert.Equal(NoLicence, AnswerMsgBox())
         Dim other As String = Path.Combine(Path.GetTempPath, "Import.txt")

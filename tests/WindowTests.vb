@@ -174,7 +174,7 @@ Public Class WindowTests
             Dim lines() As String = Run(Function() d.ListDiag.Items.Cast(Of String).ToArray)
             Assert.True(lines.Contains("Routeur visible: OUI"), String.Join("|", lines))
             Assert.Contains("Connection Internet visible: NON", lines)
-            Assert.Contains("Bornes Wifi AP EXT Visibles: ,117,118.", lines)
+            Assert.Contains("Bornes Wifi AP EXT Visibles: 117,118.", lines)
             Assert.Contains("Bornes Wifi CL EXT Visibles: Aucune", lines)
             Assert.Contains("Bornes Wifi AP INT Visibles: 161.", lines)
             Assert.Equal(24, Run(Function() d.DiagProgress.Value))

@@ -25,8 +25,16 @@ Public Class ConfDownaloader
         Status.Text = Math.Round(e.ProgressPercentage) & " %"
     End Sub
 
-    Private Sub CL_Finish() Handles WebCL.DownloadFileCompleted
+    Private Sub CL_Finish(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles WebCL.DownloadFileCompleted
         fnametoload = Nothing
+        ' A failed download leaves no file to read: the buttons come back for another try.
+        If e.Error IsNot Nothing Then
+            Status.Text = "Connectivité internet inexistante"
+            OK_Button.Enabled = True
+            QuitterBtn.Enabled = True
+            System.IO.File.Delete(Application.StartupPath & "\Confs\NewConf.in5")
+            Exit Sub
+        End If
 
         Dim TMPCName As String
         TMPCName = Form1.ReadConf("GENERAL", "Nom", Application.StartupPath & "\Confs\NewConf.in5").Replace(" ", "_")

@@ -94,7 +94,7 @@ Public Class Diagnostic
         If ListWifiEXTAP = "Bornes Wifi AP EXT Visibles: " Then
             ListDiag.Items.Add(ListWifiEXTAP + "Aucune")
         Else
-            ListDiag.Items.Add(ListWifiEXTAP + ".")
+            ListDiag.Items.Add(ListWifiEXTAP.Replace(": ,", ": ") + ".")
         End If
 
         ' WIFI BORNES CL EXT
@@ -130,7 +130,7 @@ Public Class Diagnostic
         If ListWifiEXTCL = "Bornes Wifi CL EXT Visibles: " Then
             ListDiag.Items.Add(ListWifiEXTCL + "Aucune")
         Else
-            ListDiag.Items.Add(ListWifiEXTCL + ".")
+            ListDiag.Items.Add(ListWifiEXTCL.Replace(": ,", ": ") + ".")
         End If
 
         ListDiag.Items.Add("")
@@ -212,7 +212,7 @@ Public Class Diagnostic
             ListDiag.Items.Add(ListWifiINTAP + "Aucune")
         Else
 
-            ListDiag.Items.Add(ListWifiINTAP + ".")
+            ListDiag.Items.Add(ListWifiINTAP.Replace(": ,", ": ") + ".")
         End If
 
         DiagProgress.Value = 24

@@ -94,7 +94,7 @@ Partial Public Class Form1
                     g.DrawString(Number, New Font("Courrier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(30, 20, 73, 15))
                 Case "e-sense", "e-senserail"
                     g.DrawImage(My.Resources.esense_red, 0, 0, 73, 60)
-                    g.DrawString(Number, New Font("Courrier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(30, 22, 73, 15))
+                    g.DrawString(Number, New Font("Courrier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(39, 22, 73, 15))
                 Case "avs", "avsrail"
                     g.DrawImage(My.Resources.AdaptationRed, 0, 0, 73, 60)
                     g.DrawString(Number, New Font("Courrier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(30, 22, 73, 15))
@@ -375,14 +375,14 @@ Partial Public Class Form1
 
             If AutoconnectToolStripMenuItem.Checked Then
 
-                If LoadReg("AutoConnectIdentifiant", "") <> "" Or System.IO.File.Exists(Application.StartupPath & "\Confs\" & LoadReg("AutoConnectIdentifiant", "XHSHDFHE") & ".in5") = True Then
+                If LoadReg("AutoConnectIdentifiant", "") <> "" AndAlso System.IO.File.Exists(Application.StartupPath & "\Confs\" & LoadReg("AutoConnectIdentifiant", "XHSHDFHE") & ".in5") = True Then
                     IdentifiantList.SelectedItem = LoadReg("AutoConnectIdentifiant", "")
 
                 ElseIf IdentifiantList.Items.Count > 0 Then
                     IdentifiantList.SelectedIndex = 0
                 End If
             Else
-                If LoadReg("LastIdentifiant", "") <> "" Or System.IO.File.Exists(Application.StartupPath & "\Confs\" & LoadReg("LastIdentifiant", "XHSHDFHE") & ".in5") = True Then
+                If LoadReg("LastIdentifiant", "") <> "" AndAlso System.IO.File.Exists(Application.StartupPath & "\Confs\" & LoadReg("LastIdentifiant", "XHSHDFHE") & ".in5") = True Then
 
                     IdentifiantList.SelectedItem = LoadReg("LastIdentifiant", "")
 
@@ -421,7 +421,7 @@ Partial Public Class Form1
 
         ' A registry DWORD comes back as a signed Int32, so going through its decimal text and
         ' back to Int32 keeps the same ARGB bits even when the value is negative.
-        Dim mycolor As Long = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\DWM", "ColorizationColor", "00000000").ToString()
+        Dim mycolor As Long = If(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\DWM", "ColorizationColor", "00000000"), "00000000").ToString()
         Dim currentColor As Color = Color.FromArgb(Convert.ToInt32(CStr(mycolor), 10))
         ' Rebuilt from R, G and B only, which makes the colour fully opaque. The accent value
         ' carries its own alpha byte, and a form's BackColor does not accept a translucent colour.

@@ -144,6 +144,7 @@ Partial Public Class Form1
         e.Graphics.DrawLine(pen, 1, 0, 1, panelheight)
         e.Graphics.DrawLine(pen, panelwidth - 1, 40, panelwidth - 1, panelheight)
         e.Graphics.DrawLine(pen, 0, panelheight - 1, panelwidth, panelheight - 1)
+        pen.Dispose()
     End Sub
     ''' <summary>
     ''' Acts only when a connection comes up. The controller is chosen by Flipped, not by which one
@@ -352,15 +353,16 @@ Partial Public Class Form1
     End Sub
 
     Public Sub relais1Btn_MouseDown() Handles Relais1Btn.MouseDown
-        ' Only swaps in the pressed image; the relay itself is acted on at MouseUp. Errors, such
-        ' as a camera number beyond Relais, are swallowed, so the button then does nothing.
+        ' Only swaps in the pressed image of the camera the relay goes to; the relay itself is
+        ' acted on at MouseUp. Errors, such as a camera number beyond Relais, are swallowed, so the
+        ' button then does nothing.
         Try
 
-            If Relais(CamNr).ToLower = "relais" Then
+            If Relais(SendPtzrToCam).ToLower = "relais" Then
                 Relais1Btn.Image = My.Resources.r1_
-            ElseIf Relais(CamNr).ToLower = "poussoir" Then
+            ElseIf Relais(SendPtzrToCam).ToLower = "poussoir" Then
                 Relais1Btn.Image = My.Resources.r1_
-            ElseIf Relais(CamNr).ToLower = "cornactiv" Then
+            ElseIf Relais(SendPtzrToCam).ToLower = "cornactiv" Then
                 Relais1Btn.Image = My.Resources.corntimer_i
             End If
 
@@ -415,11 +417,11 @@ Partial Public Class Form1
     Public Sub relais2Btn_MouseDown() Handles Relais2Btn.MouseDown
         Try
 
-            If Relais(CamNr).ToLower = "relais" Then
+            If Relais(SendPtzrToCam).ToLower = "relais" Then
                 Relais2Btn.Image = My.Resources.r2_
-            ElseIf Relais(CamNr).ToLower = "poussoir" Then
+            ElseIf Relais(SendPtzrToCam).ToLower = "poussoir" Then
                 Relais2Btn.Image = My.Resources.r2_
-            ElseIf Relais(CamNr).ToLower = "cornactiv" Then
+            ElseIf Relais(SendPtzrToCam).ToLower = "cornactiv" Then
                 Relais2Btn.Image = My.Resources.cornopen_i
             End If
         Catch ex As Exception

@@ -88,6 +88,16 @@ Partial Public Class Form1
     End Sub
 
     Private Sub DecoWithoutCut()
+        ' The menu is offered on the PiP camera's thumbnail too: that one leaves the PiP view.
+        If ContextMenuCamNr = CamNrPiP Then
+            ptzpip.Disconnect(False)
+            EventOnCamNr = CamNrPiP
+            AxisServPip.Stop()
+            ptzmenupip.Visible = False
+            ptzmenupip.DisableRonde()
+            CamNrPiP = 0
+            Exit Sub
+        End If
         ' Recorded before CamNr is cleared, as in the other disconnect paths.
         EventOnCamNr = CamNr
         AxisServ.Stop()
@@ -157,7 +167,7 @@ Partial Public Class Form1
 
     Private Sub ConfigServ()
         Configure_Serv.Show()
-        Configure_Serv.WebBr.Navigate("http://" & Login & ":" & Pass & "@" & Endpoint(ContextMenuCamNr) & ":" & WebPort(ContextMenuCamNr) & "/admin/users.shtml?id=73")
+        Configure_Serv.WebBr.Navigate("http://" & Uri.EscapeDataString(Login) & ":" & Uri.EscapeDataString(Pass) & "@" & Endpoint(ContextMenuCamNr) & ":" & WebPort(ContextMenuCamNr) & "/admin/users.shtml?id=73")
     End Sub
 
     Private Sub ShowCamInfo()

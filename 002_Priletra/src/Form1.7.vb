@@ -38,6 +38,7 @@ Partial Public Class Form1
         g.SmoothingMode = SmoothingMode.HighQuality
 
 
+        Dim textfont As New Font("Courrier New", 15, FontStyle.Bold, GraphicsUnit.Pixel)
         g.DrawImage(My.Resources.fondidentifiant, 0, 0, 202, 28)
         g.DrawImage(My.Resources.fondidentifiantgreen, 0, 0, CInt(Math.Round(Percent * 202 / 100)), 28)
 
@@ -52,7 +53,7 @@ Partial Public Class Form1
             g.DrawImage(My.Resources.identifiantfleche, 180, 10, 14, 8)
             Try
                 ' An empty name throws on Substring and draws no text.
-                g.DrawString(texti.ToUpper.Substring(0, 1) + texti.ToLower.Substring(1), New Font("Courrier New", 15, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, 5, 4)
+                g.DrawString(texti.ToUpper.Substring(0, 1) + texti.ToLower.Substring(1), textfont, Brushes.Black, 5, 4)
             Catch ex As Exception
 
             End Try
@@ -60,7 +61,7 @@ Partial Public Class Form1
         Else
             g.DrawImage(My.Resources.identifiantfleche, 180, 11, 14, 8)
             Try
-                g.DrawString(texti.ToUpper.Substring(0, 1) + texti.ToLower.Substring(1), New Font("Courrier New", 15, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.DimGray, 5, 5)
+                g.DrawString(texti.ToUpper.Substring(0, 1) + texti.ToLower.Substring(1), textfont, Brushes.DimGray, 5, 5)
             Catch ex As Exception
 
             End Try
@@ -82,7 +83,10 @@ Partial Public Class Form1
             Text = "Ralbevan Priletra" + virtualize
         End Try
         g.Dispose()
+        textfont.Dispose()
+        Dim previous As Image = IdentifiantProgress.BackgroundImage
         IdentifiantProgress.BackgroundImage = btm
+        If previous IsNot Nothing Then previous.Dispose()
 
     End Sub
 
@@ -310,18 +314,19 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Waits at most TimeOut for the connect, and the result is whatever Connected shows after that
-    ''' wait. The socket is closed before returning, and any exception gives False.
+    ''' wait. The socket is closed before returning, also when an exception gives False.
     ''' </summary>
     Function CheckPort(ByVal Addr As String, ByVal Portt As Integer) As Boolean
+        Dim s As New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
         Try
-            Dim s As New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
             Dim result As IAsyncResult = s.BeginConnect(Addr, Portt, Nothing, Nothing)
             Dim success As Boolean = result.AsyncWaitHandle.WaitOne(TimeOut, True)
             Dim con As Boolean = s.Connected
-            s.Close()
             Return con
         Catch ex As Exception
             Return False
+        Finally
+            s.Close()
         End Try
     End Function
 
@@ -329,8 +334,8 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Runs once per worker pass. It checks every camera from index 1 up to the first empty Ip,
-    ''' except the ones shown in the main view or the PiP. Each thread reads its number from trd, so
-    ''' threads start 150 ms apart.
+    ''' except the ones shown in the main view or the PiP. Each thread reads its number from its own
+    ''' name; threads start 150 ms apart.
     ''' </summary>
     Sub CheckCams() Handles BackCamChecker.DoWork
         Dim i As Integer
@@ -351,12 +356,13 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Each thread reads its camera number from the shared trd.Name. It then sets Endpoint and Lan
-    ''' for that camera, where an empty Endpoint means unreachable, and reports through CamStatus.
+    ''' Each thread reads its camera number from its own name, set before it started. It then sets
+    ''' Endpoint and Lan for that camera, where an empty Endpoint means unreachable, and reports
+    ''' through CamStatus, one thread at a time, so no report takes another camera's number.
     ''' </summary>
     Private Sub Runthreadcc()
         Dim mynr As Integer
-        mynr = trd.Name
+        mynr = Thread.CurrentThread.Name
         ' The LAN address is checked first, by ARP with a MAC match. Only if that fails is the Dns
         ' name tried on SerialPort over TCP.
         If IsGoodServ(Ip(mynr), MacAdress(mynr)) Then
@@ -370,8 +376,10 @@ Partial Public Class Form1
             Endpoint(mynr) = ""
             Lan(mynr) = False
         End If
-        EventOnCamNr = mynr
-        CamStatus.RaiseEvents()
+        SyncLock CamStatus
+            EventOnCamNr = mynr
+            CamStatus.RaiseEvents()
+        End SyncLock
 
     End Sub
 
@@ -449,13 +457,14 @@ Partial Public Class Form1
     Public Sub DisablePressAndHold()
         ' The current pen and touch values are kept first, and a default is used when a value is
         ' missing. PressAndHoldDisabled records that they were overwritten.
-        WaitTime = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Wisp\Pen\SysEventParameters\", "WaitTime", "000001f4").ToString
-        HoldTime = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Wisp\Pen\SysEventParameters\", "HoldTime", "00000c80").ToString
-        HoldMode = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Wisp\Pen\SysEventParameters\", "HoldMode", "00000001").ToString
-        TouchMode_hold = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Wisp\Touch\", "TouchMode_hold", 1).ToString
-        TouchModeN_HoldTime_BeforeAnimation = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Wisp\Touch\", "TouchModeN_HoldTime_BeforeAnimation", "00000043").ToString
-        TouchModeN_HoldTime_Animation = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Wisp\Touch\", "TouchModeN_HoldTime_Animation", "00000043").ToString
-        MultiTouchEnabled = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Wisp\MultiTouch\", "MultiTouchEnabled", "00000001").ToString
+        ' A missing key gives Nothing rather than the default, so the default is put in then too.
+        WaitTime = If(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Wisp\Pen\SysEventParameters\", "WaitTime", "000001f4"), "000001f4").ToString
+        HoldTime = If(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Wisp\Pen\SysEventParameters\", "HoldTime", "00000c80"), "00000c80").ToString
+        HoldMode = If(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Wisp\Pen\SysEventParameters\", "HoldMode", "00000001"), "00000001").ToString
+        TouchMode_hold = If(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Wisp\Touch\", "TouchMode_hold", 1), 1).ToString
+        TouchModeN_HoldTime_BeforeAnimation = If(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Wisp\Touch\", "TouchModeN_HoldTime_BeforeAnimation", "00000043"), "00000043").ToString
+        TouchModeN_HoldTime_Animation = If(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Wisp\Touch\", "TouchModeN_HoldTime_Animation", "00000043"), "00000043").ToString
+        MultiTouchEnabled = If(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Wisp\MultiTouch\", "MultiTouchEnabled", "00000001"), "00000001").ToString
 
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Wisp\Pen\SysEventParameters\", "WaitTime", 64, Microsoft.Win32.RegistryValueKind.DWord)
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Wisp\Pen\SysEventParameters\", "HoldTime", 238, Microsoft.Win32.RegistryValueKind.DWord)

@@ -229,7 +229,9 @@ Partial Public Class Form1
                     If MsgBox("Le Fichier Existe Déja, Voulez vous l'écraser?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                         IO.File.Copy(FileS(0), Application.StartupPath & "\Confs\" & My.Computer.FileSystem.GetName(FileS(0)), True)
                         ' No repopulate is needed because the name is already listed. Selecting it
-                        ' reloads the conf through SelectedValueChanged.
+                        ' reloads the conf through SelectedValueChanged, after the selection is
+                        ' cleared, so that the conf selected already changes selection too.
+                        IdentifiantList.SelectedIndex = -1
                         IdentifiantList.SelectedItem = Name.Substring(0, Name.Length - 4)
                     End If
                 Else
@@ -451,6 +453,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Select_Another_Identifiant() Handles IdentifiantList.SelectedValueChanged
+        ' A selection cleared, as when the list is emptied to be filled again, loads nothing.
+        If IdentifiantList.SelectedItem Is Nothing Then Exit Sub
 
         FindConf.Hide()
         ' EventOnCamNr takes the camera number before CamNr is cleared.
@@ -473,7 +477,6 @@ Partial Public Class Form1
             ptzmenupip.DisableRonde()
             CamNrPiP = 0
         End If
-        ' This throws if nothing is selected.
         CurrentIdentifiant = ReadConf("GENERAL", "Nom", Application.StartupPath & "\Confs\" & IdentifiantList.SelectedItem.ToString & ".in5")
         UpdateIndentifiantProgress(CurrentIdentifiant, False)
         LoadConf(IdentifiantList.SelectedItem.ToString)

@@ -30,8 +30,8 @@ Partial Public Class Form1
 
 
     'focus inits
-    Private Declare Function SetFocus Lib "user32" (ByVal hwnd As Long) As Long
-    Private Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Long
+    Private Declare Function SetFocus Lib "user32" (ByVal hwnd As IntPtr) As IntPtr
+    Private Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As IntPtr) As Boolean
 
 
     ''' <summary>
