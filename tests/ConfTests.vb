@@ -164,7 +164,10 @@ Public Class ConfTests
     Public Sub DeleteRemovesTheSelectedConf()
         File.WriteAllText(Path.Combine(Confs, "Site.in5"), ConfText("Site"))
         Dim f = StartWithConfs()
-        ' Shown, the list is filled again and nothing is selected: the user picks one first.
+        ' Shown, the list is filled again and nothing is selected: nothing is deleted then.
+        Run(Sub() f.SupprimerIdentifiantMenu.PerformClick())
+        Assert.True(File.Exists(Path.Combine(Confs, "Site.in5")))
+        ' The user picks one first.
         Post(Sub() f.IdentifiantList.SelectedItem = "Site")
         AnswerMsgBox()
         Post(Sub() f.SupprimerIdentifiantMenu.PerformClick())

@@ -248,6 +248,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub SupprimerToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SupprimerIdentifiantMenu.Click
+        ' With no row selected there is nothing to delete.
+        If IdentifiantList.SelectedItem Is Nothing Then Exit Sub
 
         ' The path is built before the list is cleared and repopulated, because the selection is
         ' lost after that.
