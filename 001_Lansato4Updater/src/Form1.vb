@@ -27,12 +27,13 @@ Public Class Form1
         If (verdispo.Text) <> "" Then
 
             ' Compared part by part as numbers, so 1.10 is newer than 1.9.
-            If New Version(verdispo.Text) > New Version(verinst.Text) Then
+            Dim dispo As New Version(verdispo.Text), inst As New Version(verinst.Text)
+            If dispo > inst Then
                 Status.text = "Vous pouvez installer la mise à jour..."
-            ElseIf New Version(verdispo.Text) = New Version(verinst.Text) Then
+            ElseIf dispo = inst Then
                 Status.text = "Priletra est à jour!"
                 If IsRunning("priletra_inst_fr") Then Application.Exit()
-            ElseIf New Version(verdispo.Text) < New Version(verinst.Text) Then
+            ElseIf dispo < inst Then
                 Status.text = "Votre version est supérieure... Vous semblez jouir de certains privilèges!"
             End If
         Else
