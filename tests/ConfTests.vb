@@ -78,15 +78,10 @@ Public Class ConfTests
     Public Sub AFailedDownloadGivesTheButtonsBack()
         ShowConsole()
         Dim d = Downloader()
-        Dim proxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
-        ' Nothing listens on port 1: the configuration server cannot be reached.
-        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:1")
-        Try
-            Submit(d, "alice", "secret")
-            Assert.True(WaitFor(Function() d.Status.Text = "Connectivité internet inexistante"), Run(Function() d.Status.Text))
-        Finally
-            Net.WebRequest.DefaultWebProxy = proxy
-        End Try
+        Unreachable(Sub()
+                        Submit(d, "alice", "secret")
+                        Assert.True(WaitFor(Function() d.Status.Text = "Connectivité internet inexistante"), Run(Function() d.Status.Text))
+                    End Sub)
         Assert.True(Run(Function() d.OK_Button.Enabled And d.QuitterBtn.Enabled))
         Assert.Empty(Directory.GetFiles(Confs))
     End Sub

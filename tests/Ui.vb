@@ -116,6 +116,17 @@ Public Module Ui
         Return text
     End Function
 
+    ''' <summary>Runs the action with the vendor's servers unreachable: the proxy is a port nothing listens on.</summary>
+    Public Sub Unreachable(ByVal action As Action)
+        Dim proxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:1")
+        Try
+            action()
+        Finally
+            Net.WebRequest.DefaultWebProxy = proxy
+        End Try
+    End Sub
+
     ''' <summary>Waits for the next file dialog and opens the given path with it.</summary>
     Public Sub AnswerFileDialog(ByVal file As String)
         Dim box As Form = Opened(Function(f) f.GetType.Name = "DialogForm")

@@ -46,16 +46,11 @@ Public Class UpdaterTests
 
     <Fact>
     Public Sub AnUnreachableServerIsACriticalProblemToo()
-        Dim proxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
-        ' Nothing listens on port 1: the update server cannot be reached.
-        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:1")
-        Try
-            Dim f = Start("9.9.9.9")
-            Assert.Equal("Problème critique / Pas d'internet...", f.Status.Text)
-            Assert.False(f.install.Enabled)
-        Finally
-            Net.WebRequest.DefaultWebProxy = proxy
-        End Try
+        Unreachable(Sub()
+                        Dim f = Start("9.9.9.9")
+                        Assert.Equal("Problème critique / Pas d'internet...", f.Status.Text)
+                        Assert.False(f.install.Enabled)
+                    End Sub)
     End Sub
 
     <Fact>
