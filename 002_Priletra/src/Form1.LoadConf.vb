@@ -8,7 +8,6 @@ Imports System.Net.Mail
 Imports AxAXISMEDIACONTROLLib
 Imports System.Threading.Thread
 Imports System.IO.File
-Imports WpfMenuTest
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form

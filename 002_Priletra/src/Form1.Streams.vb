@@ -3,7 +3,6 @@ Imports AxAXISMEDIACONTROLLib
 
 Imports System.IO
 Imports System.Runtime.InteropServices
-Imports Priletra.Com.AxisPanDriverLib
 Imports System.Threading
 Imports System.Net
 Imports Windows7.Multitouch
