@@ -106,14 +106,14 @@ Public Class CameraTests
         Using s As New CameraSet("Dome/relais")
             s.Connect(1)
             Dim before As Integer = Run(Function() s.Form.DebitVideoTrackBar.Value)
-            Press(s.Form, "Qual_MD", "Qual_Click", s.Form.Qual, EventArgs.Empty)
+            Press(s.Form, "Qual_MD", "Qual_MU", s.Form.Qual, EventArgs.Empty)
             Run(Sub()
                     Assert.Equal(before + 10, s.Form.DebitVideoTrackBar.Value)
                     Assert.Equal(CStr(before + 10), s.Form.LoadReg("Site1", ""))
                     Assert.Contains("compression=" & (90 - before), s.Form.AxisServ.MediaURL)
                     s.Form.DebitVideoTrackBar.Value = 95
                 End Sub)
-            Press(s.Form, "Qual_MD", "Qual_Click", s.Form.Qual, EventArgs.Empty)
+            Press(s.Form, "Qual_MD", "Qual_MU", s.Form.Qual, EventArgs.Empty)
             Assert.Equal(99, Run(Function() s.Form.DebitVideoTrackBar.Value))
         End Using
     End Sub

@@ -1,7 +1,7 @@
 Imports Priletra
 
 ''' <summary>
-''' The console's configuration jobs (identifiants in Confs), through Form1 and ConfDownaloader
+''' The console's configuration jobs (identifiants in Confs), through Form1 and ConfDownloader
 ''' against the stand-in configuration server. Every conf here has no licence.
 ''' </summary>
 Public Class ConfTests
@@ -17,14 +17,14 @@ Public Class ConfTests
         CloseConsole()
     End Sub
 
-    Private Function Downloader() As ConfDownaloader
-        Dim d As ConfDownaloader = Opened(Function(x) TypeOf x Is ConfDownaloader, 20)
+    Private Function Downloader() As ConfDownloader
+        Dim d As ConfDownloader = Opened(Function(x) TypeOf x Is ConfDownloader, 20)
         Assert.NotNull(d)
         Return d
     End Function
 
     ''' <summary>Types the login and password into the downloader and presses Go.</summary>
-    Private Sub Submit(ByVal d As ConfDownaloader, ByVal login As String, ByVal pass As String)
+    Private Sub Submit(ByVal d As ConfDownloader, ByVal login As String, ByVal pass As String)
         ' Shown is not yet on screen: the button takes a press once it can be selected.
         Assert.True(WaitFor(Function() d.OK_Button.CanSelect))
         Run(Sub()
@@ -34,8 +34,8 @@ Public Class ConfTests
         Post(Sub() d.OK_Button.PerformClick())
     End Sub
 
-    Private Function Download(ByVal login As String, ByVal pass As String, ByVal status As String) As ConfDownaloader
-        Dim d As ConfDownaloader = Downloader()
+    Private Function Download(ByVal login As String, ByVal pass As String, ByVal status As String) As ConfDownloader
+        Dim d As ConfDownloader = Downloader()
         Submit(d, login, pass)
         Assert.True(WaitFor(Function() d.Status.Text = status), Run(Function() d.Status.Text & " Go enabled: " & d.OK_Button.Enabled))
         Return d

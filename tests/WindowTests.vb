@@ -91,7 +91,7 @@ Public Class WindowTests
             xs.Add(Run(Function() F.CamContainer.Location.X))
         Next
         Assert.Equal({-73, -146, -219, -219}, xs.ToArray)
-        [Call]("CamContainer_Paint", F.CamContainer, New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120))
+        [Call]("CamContainer_MouseWheel", F.CamContainer, New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120))
         Assert.Equal(-146, Run(Function() F.CamContainer.Location.X))
         [Call]("SlideLeft_Click")
         [Call]("SlideLeft_Click")
@@ -120,7 +120,7 @@ Public Class WindowTests
         Dim grab As Point = Run(Function() F.VideoPanel.PointToScreen(New Point(100, 100)))
         Xdotool("mousemove", grab.X, grab.Y, "mousedown", 1)
         Threading.Thread.Sleep(300)
-        Post(Sub() CameraSet.Call(F, "Pictures_MouseDown"))
+        Post(Sub() CameraSet.Call(F, "DragWindow"))
         Threading.Thread.Sleep(300)
         Xdotool("mousemove", grab.X + 40, grab.Y + 25)
         Threading.Thread.Sleep(300)

@@ -1,6 +1,6 @@
 Public Class Diagnostic
 
-    Private Sub Button1_Click() Handles Quitter.Click
+    Private Sub Quitter_Click() Handles Quitter.Click
         Me.Close()
     End Sub
 

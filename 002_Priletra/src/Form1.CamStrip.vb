@@ -134,7 +134,7 @@ Partial Public Class Form1
         CamNrPiP = ContextMenuCamNr
         ' Both views start their progress at 10 before the stream and PTZ connect.
         PiPPercent = 10
-        UpdateIndentifiantProgress(CurrentIdentifiant, False)
+        UpdateIdentifiantProgress(CurrentIdentifiant, False)
         AxisServPip.MediaUsername = Login
         AxisServPip.MediaPassword = Pass
         AxisServPip.AutoStart = True
@@ -192,7 +192,7 @@ Partial Public Class Form1
         If AxisServ.Status = 1 Then
             AutoConnectDone = True
             Percent = 10
-            UpdateIndentifiantProgress(CurrentIdentifiant, False)
+            UpdateIdentifiantProgress(CurrentIdentifiant, False)
             ' Case-insensitive substring test, so "OptimaHD" and "VisionaIpHDRail" both count as
             ' HD.
             If Type(CamNr).ToLower.Contains("hd") Then
@@ -219,7 +219,7 @@ Partial Public Class Form1
             If debval = DebitVideoTrackBar.Value Then DebitVideoTrackBar_Scroll()
             ptz.SetSpeed(25)
             ptz.Connect(Endpoint(CamNr), SerialPort(CamNr), Vx(CamNr), WebPort(CamNr), GetTypes(CamNr), Login, Pass, ShouldCutLight, Relais(CamNr))
-            UpdateIndentifiantProgress(CurrentIdentifiant, False)
+            UpdateIdentifiantProgress(CurrentIdentifiant, False)
             MeResize()
             CanSound = True
             DebitVideoTrackBar.Show()
@@ -319,7 +319,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Wheel up (positive delta) slides the strip left, wheel down slides it right.
     ''' </summary>
-    Private Sub CamContainer_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CamContainer.MouseWheel
+    Private Sub CamContainer_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CamContainer.MouseWheel
         If e.Delta > 0 Then
             SlideLeft_Click()
         Else

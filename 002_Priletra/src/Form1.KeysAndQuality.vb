@@ -24,7 +24,7 @@ Partial Public Class Form1
                         Else
                             ptzpip.DroiteStart(False)
                         End If
-                    Catch ex2 As Exception
+                    Catch ex As Exception
                     End Try
                 Case Keys.Left, Keys.NumPad4
                     GaucheBtn.Image = My.Resources.gauche_
@@ -34,7 +34,7 @@ Partial Public Class Form1
                         Else
                             ptzpip.GaucheStart(False)
                         End If
-                    Catch ex4 As Exception
+                    Catch ex As Exception
                     End Try
                 Case Keys.Up, Keys.NumPad8
                     HautBtn.Image = My.Resources.haut_
@@ -44,7 +44,7 @@ Partial Public Class Form1
                         Else
                             ptzpip.HautStart(False)
                         End If
-                    Catch ex0 As Exception
+                    Catch ex As Exception
                     End Try
                 Case Keys.Down, Keys.NumPad2
                     BasBtn.Image = My.Resources.bas_
@@ -54,7 +54,7 @@ Partial Public Class Form1
                         Else
                             ptzpip.BasStart(False)
                         End If
-                    Catch ex3 As Exception
+                    Catch ex As Exception
                     End Try
                 Case Keys.NumPad9
                     HautDroiteBtn.Image = My.Resources.diag_haut_droite_
@@ -64,7 +64,7 @@ Partial Public Class Form1
                         Else
                             ptzpip.HautDroiteStart()
                         End If
-                    Catch ex0 As Exception
+                    Catch ex As Exception
                     End Try
                 Case Keys.NumPad7
                     HautGaucheBtn.Image = My.Resources.diag_haut_gauche_
@@ -74,7 +74,7 @@ Partial Public Class Form1
                         Else
                             ptzpip.HautGaucheStart()
                         End If
-                    Catch ex0 As Exception
+                    Catch ex As Exception
                     End Try
                 Case Keys.NumPad1
                     BasGaucheBtn.Image = My.Resources.diag_bas_gauche_
@@ -84,7 +84,7 @@ Partial Public Class Form1
                         Else
                             ptzpip.BasGaucheStart()
                         End If
-                    Catch ex0 As Exception
+                    Catch ex As Exception
                     End Try
                 Case Keys.NumPad3
                     BasDroiteBtn.Image = My.Resources.diag_bas_droite_
@@ -94,7 +94,7 @@ Partial Public Class Form1
                         Else
                             ptzpip.BasDroiteStart()
                         End If
-                    Catch ex0 As Exception
+                    Catch ex As Exception
                     End Try
                 Case Keys.PageDown, Keys.Subtract
                     ZmoinsBtn.Image = My.Resources.zmoins_
@@ -104,7 +104,7 @@ Partial Public Class Form1
                         Else
                             ptzpip.ZoomMoinsStart()
                         End If
-                    Catch ex0 As Exception
+                    Catch ex As Exception
                     End Try
                 Case Keys.PageUp, Keys.Add
                     ZplusBtn.Image = My.Resources.zplus_
@@ -114,7 +114,7 @@ Partial Public Class Form1
                         Else
                             ptzpip.ZoomPlusStart()
                         End If
-                    Catch ex0 As Exception
+                    Catch ex As Exception
                     End Try
                 Case Keys.I, Keys.Divide
                     RailGaucheBtn.Image = My.Resources.railgauche_
@@ -124,7 +124,7 @@ Partial Public Class Form1
                         Else
                             ptzpip.RailGauche()
                         End If
-                    Catch ex0 As Exception
+                    Catch ex As Exception
                     End Try
                 Case Keys.P, Keys.Multiply
                     RailDroiteBtn.Image = My.Resources.raildroite_
@@ -134,7 +134,7 @@ Partial Public Class Form1
                         Else
                             ptzpip.RailDroite()
                         End If
-                    Catch ex0 As Exception
+                    Catch ex As Exception
                     End Try
                 Case Keys.O, Keys.NumPad0
                     RailStopBtn.Image = My.Resources.railstop_
@@ -144,7 +144,7 @@ Partial Public Class Form1
                         Else
                             ptzpip.RailStop()
                         End If
-                    Catch ex0 As Exception
+                    Catch ex As Exception
                     End Try
                 Case Keys.E
                     AmpouleBtn.Image = My.Resources.amp_
@@ -154,7 +154,7 @@ Partial Public Class Form1
                         Else
                             ptzpip.Eclairage()
                         End If
-                    Catch ex0 As Exception
+                    Catch ex As Exception
                     End Try
                 Case Keys.A, Keys.NumPad5
                     AutoBtn.Image = My.Resources.auto_
@@ -164,7 +164,7 @@ Partial Public Class Form1
                         Else
                             ptzpip.ModeAuto()
                         End If
-                    Catch ex0 As Exception
+                    Catch ex As Exception
                     End Try
             End Select
             ' Set for every key, including ones matched by no Case, so holding an unmapped key
@@ -185,7 +185,7 @@ Partial Public Class Form1
                     Else
                         ptzpip.DroiteStop()
                     End If
-                Catch ex2 As Exception
+                Catch ex As Exception
                 End Try
             Case Keys.Left, Keys.NumPad4
                 GaucheBtn.Image = My.Resources.gauche
@@ -195,7 +195,7 @@ Partial Public Class Form1
                     Else
                         ptzpip.GaucheStop()
                     End If
-                Catch ex4 As Exception
+                Catch ex As Exception
                 End Try
             Case Keys.Up, Keys.NumPad8
                 HautBtn.Image = My.Resources.haut
@@ -205,7 +205,7 @@ Partial Public Class Form1
                     Else
                         ptzpip.HautStop()
                     End If
-                Catch ex0 As Exception
+                Catch ex As Exception
                 End Try
             Case Keys.Down, Keys.NumPad2
                 BasBtn.Image = My.Resources.bas
@@ -215,7 +215,7 @@ Partial Public Class Form1
                     Else
                         ptzpip.BasStop()
                     End If
-                Catch ex3 As Exception
+                Catch ex As Exception
                 End Try
             Case Keys.NumPad9
                 HautDroiteBtn.Image = My.Resources.diag_haut_droite
@@ -225,7 +225,7 @@ Partial Public Class Form1
                     Else
                         ptzpip.HautDroiteStop()
                     End If
-                Catch ex0 As Exception
+                Catch ex As Exception
                 End Try
             Case Keys.NumPad7
                 HautGaucheBtn.Image = My.Resources.diag_haut_gauche
@@ -235,7 +235,7 @@ Partial Public Class Form1
                     Else
                         ptzpip.HautGaucheStop()
                     End If
-                Catch ex0 As Exception
+                Catch ex As Exception
                 End Try
             Case Keys.NumPad1
                 BasGaucheBtn.Image = My.Resources.diag_bas_gauche
@@ -245,7 +245,7 @@ Partial Public Class Form1
                     Else
                         ptzpip.BasGaucheStop()
                     End If
-                Catch ex0 As Exception
+                Catch ex As Exception
                 End Try
             Case Keys.NumPad3
                 BasDroiteBtn.Image = My.Resources.diag_bas_droite
@@ -255,7 +255,7 @@ Partial Public Class Form1
                     Else
                         ptzpip.BasDroiteStop()
                     End If
-                Catch ex0 As Exception
+                Catch ex As Exception
                 End Try
             Case Keys.PageDown, Keys.Subtract
                 ZmoinsBtn.Image = My.Resources.zmoins
@@ -265,7 +265,7 @@ Partial Public Class Form1
                     Else
                         ptzpip.ZoomMoinsStop()
                     End If
-                Catch ex0 As Exception
+                Catch ex As Exception
                 End Try
             Case Keys.PageUp, Keys.Add
                 ZplusBtn.Image = My.Resources.zplus
@@ -275,7 +275,7 @@ Partial Public Class Form1
                     Else
                         ptzpip.ZoomPlusStop()
                     End If
-                Catch ex0 As Exception
+                Catch ex As Exception
                 End Try
             ' Rail, lighting and auto keys send a one-shot command on KeyDown, so release only
             ' restores the image; rail travel is halted with its own key.
@@ -302,7 +302,7 @@ Partial Public Class Form1
         End Select
     End Sub
 
-    Public Function SynthMediaUrl(ByVal numba As Integer) As String
+    Public Function SynthMediaUrl(ByVal nr As Integer) As String
         ' The slider is inverted: Value 20 gives ideal 80, which requests 320x180 (CIF without HD)
         ' at compression 80.
         Dim ideal As Integer = 100 - DebitVideoTrackBar.Value
@@ -338,9 +338,9 @@ Partial Public Class Form1
             End Select
         End If
 
-        ' numba indexes both Endpoint and RtpPort, so the two arrays must hold the same camera at
+        ' nr indexes both Endpoint and RtpPort, so the two arrays must hold the same camera at
         ' the same index.
-        Return "rtsp://" & Endpoint(numba) & ":" & RtpPort(numba) & "/axis-media/media.amp?videocodec=h264&resolution=" & r & "&compression=" & ideal & "&fps=25&audio=0"
+        Return "rtsp://" & Endpoint(nr) & ":" & RtpPort(nr) & "/axis-media/media.amp?videocodec=h264&resolution=" & r & "&compression=" & ideal & "&fps=25&audio=0"
     End Function
 
     ''' <summary>
@@ -441,7 +441,7 @@ Partial Public Class Form1
     Private Sub SlideRightBtn_Hover() Handles SlideRight.MouseHover
         CommandeTip.SetToolTip(SlideRight, "Caméras suivantes")
     End Sub
-    Private Sub SlideLefttBtn_Hover() Handles SlideLeft.MouseHover
+    Private Sub SlideLeftBtn_Hover() Handles SlideLeft.MouseHover
         CommandeTip.SetToolTip(SlideLeft, "Caméras précédentes")
     End Sub
 
@@ -470,7 +470,7 @@ Partial Public Class Form1
     Private Sub Qual_Hover() Handles Qual.MouseHover
         CommandeTip.SetToolTip(Qual, "Qualité")
     End Sub
-    Private Sub Ferf_Hover() Handles Perf.MouseHover
+    Private Sub Perf_Hover() Handles Perf.MouseHover
         CommandeTip.SetToolTip(Perf, "Fluidité")
     End Sub
 

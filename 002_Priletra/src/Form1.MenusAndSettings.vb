@@ -168,7 +168,7 @@ Partial Public Class Form1
         PlayContext.Show(sender, 2, 2)
     End Sub
 
-    Private Sub QuitterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuitterMenu.Click
+    Private Sub QuitterMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuitterMenu.Click
         ' Application.Exit raises FormClosing, so the settings are saved on this path too.
         Application.Exit()
     End Sub
@@ -208,14 +208,14 @@ Partial Public Class Form1
         ' UpdateMode is set before the modal dialog opens. PopulateIdentifiant runs after the
         ' dialog closes, so new files get listed.
         UpdateMode = False
-        ConfDownaloader.ShowDialog()
+        ConfDownloader.ShowDialog()
         PopulateIdentifiant()
         If IdentifiantList.Items.Count > 0 Then
             IdentifiantList.SelectedIndex = 0
         End If
     End Sub
 
-    Private Sub DepuisUnFichierToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MAJIdentifiantFichierMenu.Click
+    Private Sub MAJIdentifiantFichierMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MAJIdentifiantFichierMenu.Click
         Dim openFileDialog1 As New OpenFileDialog
         openFileDialog1.DefaultExt = "*.in5"
         openFileDialog1.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.Desktop
@@ -247,7 +247,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub SupprimerToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SupprimerIdentifiantMenu.Click
+    Private Sub SupprimerIdentifiantMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SupprimerIdentifiantMenu.Click
         ' With no row selected there is nothing to delete.
         If IdentifiantList.SelectedItem Is Nothing Then Exit Sub
 
@@ -266,7 +266,7 @@ Partial Public Class Form1
         IO.File.Delete(FileName)
         ClearStringArrays()
         CurrentIdentifiant = ""
-        UpdateIndentifiantProgress("", False)
+        UpdateIdentifiantProgress("", False)
         PopulateIdentifiant()
         Try
             IdentifiantList.SelectedIndex = 0
@@ -279,9 +279,9 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub MettreÀJourToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MettreAJourIdentifiantMenu.Click
+    Private Sub MettreAJourIdentifiantMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MettreAJourIdentifiantMenu.Click
         UpdateMode = True
-        ConfDownaloader.ShowDialog()
+        ConfDownloader.ShowDialog()
         PopulateIdentifiant()
         If IdentifiantList.Items.Count > 0 Then
             IdentifiantList.SelectedIndex = 0
@@ -326,7 +326,7 @@ Partial Public Class Form1
         SaveReg("EclairageAuto", StateInverter(CBool(LoadReg("EclairageAuto", True))))
     End Sub
 
-    Private Sub SauverLétatActuelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoSauveMenu.Click
+    Private Sub AutoSauveMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoSauveMenu.Click
         ' Only status 1 is refused here.
         If AxisServ.Status <> 1 Then
             SaveReg("AutoConnectIdentifiant", CurrentIdentifiant)
@@ -354,7 +354,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub PriseEnMainÀDistanceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PEMMenu.Click
+    Private Sub PEMMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PEMMenu.Click
 
         If IO.File.Exists(Application.StartupPath & "\pem.exe") Then
             UacStuff.RunAsAdmin(Application.StartupPath & "\pem.exe", False, "")
@@ -394,7 +394,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ManuelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ManuelMenu.Click
+    Private Sub ManuelMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ManuelMenu.Click
         If IO.File.Exists(Application.StartupPath & "\manuelin6.pdf") Then
             Shell("explorer.exe " & Application.StartupPath & "\manuelin6.pdf", AppWinStyle.NormalFocus, False, -1)
         Else
@@ -403,7 +403,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub SupportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SupportMenu.Click
+    Private Sub SupportMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SupportMenu.Click
         Shell("explorer.exe http://www.vendor.example/support-technique/logiciel-videosurveillance.html")
     End Sub
 
@@ -411,7 +411,7 @@ Partial Public Class Form1
         Qual.Image = Nothing
     End Sub
 
-    Private Sub Qual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Qual.MouseUp
+    Private Sub Qual_MU(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Qual.MouseUp
         Qual.Image = My.Resources.qual
         Try
             ' The setter is relied on to throw past the limit. The catch then clamps to the
@@ -427,7 +427,7 @@ Partial Public Class Form1
         Perf.Image = Nothing
     End Sub
 
-    Private Sub Perf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Perf.MouseUp
+    Private Sub Perf_MU(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Perf.MouseUp
         Perf.Image = My.Resources.perf
         Try
             ' Same as Qual, clamped to the minimum.
@@ -437,7 +437,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub ManuellementToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigurerLeRouteurMenu.Click
+    Private Sub ConfigurerLeRouteurMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigurerLeRouteurMenu.Click
         Dim localHostIP As String = System.Net.Dns.GetHostByName(System.Net.Dns.GetHostName()).AddressList.GetValue(0).ToString()
         Shell("c:\program files\Internet Explorer\iexplore.exe http://" & localHostIP.Substring(0, localHostIP.LastIndexOf(".") + 1) & "1", AppWinStyle.NormalFocus, False, -1)
     End Sub
@@ -480,7 +480,7 @@ Partial Public Class Form1
             CamNrPiP = 0
         End If
         CurrentIdentifiant = ReadConf("GENERAL", "Nom", Application.StartupPath & "\Confs\" & IdentifiantList.SelectedItem.ToString & ".in5")
-        UpdateIndentifiantProgress(CurrentIdentifiant, False)
+        UpdateIdentifiantProgress(CurrentIdentifiant, False)
         LoadConf(IdentifiantList.SelectedItem.ToString)
     End Sub
 
@@ -512,7 +512,7 @@ Partial Public Class Form1
         Next
     End Sub
 
-    Public Sub closedbutnochange() Handles Me.VisibleChanged
+    Public Sub RememberIdentifiant() Handles Me.VisibleChanged
         If Visible Then
             ' The selection is remembered on show. It is put back on hide if the user left nothing
             ' selected.

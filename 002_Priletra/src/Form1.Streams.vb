@@ -164,19 +164,19 @@ Partial Public Class Form1
         Select Case e.theNewStatus
             Case 19, 1025
                 Percent = 20
-                UpdateIndentifiantProgress(CurrentIdentifiant, False)
+                UpdateIdentifiantProgress(CurrentIdentifiant, False)
 
             Case 65555
                 Percent = 33
-                UpdateIndentifiantProgress(CurrentIdentifiant, False)
+                UpdateIdentifiantProgress(CurrentIdentifiant, False)
 
             Case 66579
                 Percent = 66
-                UpdateIndentifiantProgress(CurrentIdentifiant, False)
+                UpdateIdentifiantProgress(CurrentIdentifiant, False)
 
             Case 1043, 263187 'RTP packets received over TCP, or audio received and playing
                 Percent = 90
-                UpdateIndentifiantProgress(CurrentIdentifiant, False)
+                UpdateIdentifiantProgress(CurrentIdentifiant, False)
 
             Case 1027, 263171 ' RTSP connection has been set up
                 ' -----------------------Set Volume-------------------------------
@@ -199,7 +199,7 @@ Partial Public Class Form1
                 CamStatus.RaiseEvents()
 
                 Percent = 100
-                UpdateIndentifiantProgress(CurrentIdentifiant, False)
+                UpdateIdentifiantProgress(CurrentIdentifiant, False)
                 ' This runs last, after the progress reaches 100 and the volume has been applied.
                 Alternativesound()
             ' This undoes everything the connected branch turned on and resets the progress to 0.
@@ -218,7 +218,7 @@ Partial Public Class Form1
                 CamStatus.RaiseEvents()
 
                 Percent = 0
-                UpdateIndentifiantProgress(CurrentIdentifiant, False)
+                UpdateIdentifiantProgress(CurrentIdentifiant, False)
         End Select
     End Sub
 
@@ -227,11 +227,11 @@ Partial Public Class Form1
             ' The PiP stream has no 20 or 33 step, and its first reported progress is already 66.
             Case 19, 1025
                 PiPPercent = 66
-                UpdateIndentifiantProgress(CurrentIdentifiant, False)
+                UpdateIdentifiantProgress(CurrentIdentifiant, False)
 
             Case 1043
                 PiPPercent = 90
-                UpdateIndentifiantProgress(CurrentIdentifiant, False)
+                UpdateIdentifiantProgress(CurrentIdentifiant, False)
 
             Case 1027
                 ' Checks the main stream's visibility, the mirror of the main handler's check, so
@@ -244,7 +244,7 @@ Partial Public Class Form1
                 CamStatus.RaiseEvents()
 
                 PiPPercent = 100
-                UpdateIndentifiantProgress(CurrentIdentifiant, False)
+                UpdateIdentifiantProgress(CurrentIdentifiant, False)
 
             Case 1
 
@@ -256,7 +256,7 @@ Partial Public Class Form1
                 CamStatus.RaiseEvents()
 
                 PiPPercent = 0
-                UpdateIndentifiantProgress(CurrentIdentifiant, False)
+                UpdateIdentifiantProgress(CurrentIdentifiant, False)
 
         End Select
     End Sub
@@ -280,7 +280,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub frmPreview_Move(ByVal sender As Object, ByVal e As System.EventArgs) Handles VideoPanel.SizeChanged, Me.Move, Me.Shown, Me.Resize
+    Private Sub PlaceOverlay(ByVal sender As Object, ByVal e As System.EventArgs) Handles VideoPanel.SizeChanged, Me.Move, Me.Shown, Me.Resize
         ' Form2 is laid over the video panel in screen coordinates and stops 43 pixels short of
         ' the panel's right edge, leaving that strip uncovered. For example, a 800x600 panel at
         ' (10,20) gives a 757x600 overlay at that client point. VideoPanel.Location is relative to
@@ -288,7 +288,7 @@ Partial Public Class Form1
         Form2.Bounds = Me.RectangleToScreen(New Rectangle(New Point(VideoPanel.Location.X, VideoPanel.Location.Y), New Size((VideoPanel.Width - 43), (VideoPanel.Height))))
     End Sub
 
-    Private Sub frmPreview_HideShow() Handles Me.VisibleChanged
+    Private Sub ShowHideOverlay() Handles Me.VisibleChanged
         Form2.Visible = Me.Visible
     End Sub
     Private Sub Demarrage() Handles MyBase.Load
@@ -394,7 +394,7 @@ Partial Public Class Form1
             ' With no configurations, the downloader runs modally, and the list is checked again
             ' afterwards because the dialog may have added entries. If it is still empty, nothing
             ' is selected.
-            ConfDownaloader.ShowDialog()
+            ConfDownloader.ShowDialog()
             ' The downloader moves its file into place, which raises no Changed for the watcher.
             PopulateIdentifiant()
             If IdentifiantList.Items.Count > 0 Then

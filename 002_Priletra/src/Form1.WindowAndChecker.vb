@@ -21,7 +21,7 @@ Partial Public Class Form1
     ''' PiPPercent fills a 7 px strip along the bottom. A pressed state moves the arrow and text
     ''' down 1 px.
     ''' </summary>
-    Sub UpdateIndentifiantProgress(ByVal texti As String, ByVal mousedown As Boolean)
+    Sub UpdateIdentifiantProgress(ByVal texti As String, ByVal mousedown As Boolean)
         Try
             ' Keeps at most 20 characters. If texti is Nothing the exception is ignored.
             If texti.Length > 20 Then
@@ -91,14 +91,14 @@ Partial Public Class Form1
     End Sub
 
     Private Sub IdentifiantProgress_MouseDown() Handles IdentifiantProgress.MouseDown
-        UpdateIndentifiantProgress(CurrentIdentifiant, True)
+        UpdateIdentifiantProgress(CurrentIdentifiant, True)
     End Sub
 
     Private Sub IdentifiantProgress_Mouseup(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles IdentifiantProgress.MouseUp
         If Not AxisServ.Visible And Not AxisServPip.Visible Then
             FindConf.Show()
         End If
-        UpdateIndentifiantProgress(CurrentIdentifiant, False)
+        UpdateIdentifiantProgress(CurrentIdentifiant, False)
     End Sub
 
     Private Sub MenuEtoile_MD() Handles MenuEtoile.MouseDown
@@ -260,7 +260,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub Pictures_MouseDown() Handles VideoPanel.MouseDown, BtnPanel.MouseDown, Me.MouseDown, Controleur.MouseDown, VersionLabel8.MouseDown
+    Private Sub DragWindow() Handles VideoPanel.MouseDown, BtnPanel.MouseDown, Me.MouseDown, Controleur.MouseDown, VersionLabel8.MouseDown
         ' With a border shown, a press on these areas starts a window drag, as if the title bar
         ' were pressed.
         If Not FormBorderStyle = FormBorderStyle.None Then
@@ -316,10 +316,10 @@ Partial Public Class Form1
     ''' Waits at most TimeOut for the connect, and the result is whatever Connected shows after that
     ''' wait. The socket is closed before returning, also when an exception gives False.
     ''' </summary>
-    Function CheckPort(ByVal Addr As String, ByVal Portt As Integer) As Boolean
+    Function CheckPort(ByVal Addr As String, ByVal Port As Integer) As Boolean
         Dim s As New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
         Try
-            Dim result As IAsyncResult = s.BeginConnect(Addr, Portt, Nothing, Nothing)
+            Dim result As IAsyncResult = s.BeginConnect(Addr, Port, Nothing, Nothing)
             Dim success As Boolean = result.AsyncWaitHandle.WaitOne(TimeOut, True)
             Dim con As Boolean = s.Connected
             Return con
@@ -342,7 +342,7 @@ Partial Public Class Form1
         i = 1
         While Ip(i) <> ""
             If (CamNr <> i) And (CamNrPiP <> i) Then
-                trd = New Thread(AddressOf Runthreadcc)
+                trd = New Thread(AddressOf CheckOneCam)
                 trd.Name = i
                 trd.IsBackground = True
                 trd.Start()
@@ -360,7 +360,7 @@ Partial Public Class Form1
     ''' Endpoint and Lan for that camera, where an empty Endpoint means unreachable, and reports
     ''' through CamStatus, one thread at a time, so no report takes another camera's number.
     ''' </summary>
-    Private Sub Runthreadcc()
+    Private Sub CheckOneCam()
         Dim mynr As Integer
         mynr = Thread.CurrentThread.Name
         ' The LAN address is checked first, by ARP with a MAC match. Only if that fails is the Dns

@@ -8,7 +8,7 @@ Public Class ShowCamInfo
         Me.Close()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mod_Btn.Click
+    Private Sub Mod_Btn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mod_Btn.Click
         ' The info labels are disposed rather than hidden, so the dialog cannot return to the info
         ' view.
         Mod_Btn.Dispose()

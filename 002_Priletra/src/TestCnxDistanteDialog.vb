@@ -19,7 +19,7 @@ Public Class TestCnxDistanteDialog
         WbBrowZ.Navigate("http://www.camtest.example/support/testserv/testserv5.php?webport=" & Form1.WebPort(Form1.ContextMenuCamNr) & "&serialport=" & Form1.SerialPort(Form1.ContextMenuCamNr) & "&rtpport=" & Form1.RtpPort(Form1.ContextMenuCamNr) & "&dyndns=" & Form1.Dns(Form1.ContextMenuCamNr))
     End Sub
 
-    Private Sub browzloaded() Handles WbBrowZ.Navigated
+    Private Sub WbBrowZ_Navigated() Handles WbBrowZ.Navigated
         Label1.Hide()
         WbBrowZ.Show()
     End Sub

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class ConfDownaloader
+Partial Class ConfDownloader
     Inherits System.Windows.Forms.Form
 
     'Form remplace la méthode Dispose pour nettoyer la liste des composants.
@@ -125,7 +125,7 @@ Partial Class ConfDownaloader
         '
         Me.CloseTimer.Interval = 1000
         '
-        'ConfDownaloader
+        'ConfDownloader
         '
         Me.AcceptButton = Me.OK_Button
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -143,7 +143,7 @@ Partial Class ConfDownaloader
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "ConfDownaloader"
+        Me.Name = "ConfDownloader"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Télécharger un identifiant"

@@ -1,4 +1,4 @@
-Public Class ConfDownaloader
+Public Class ConfDownloader
     Public WithEvents WebCL As New System.Net.WebClient
     Public QuitCount As Integer
     Public fnametoload As String
@@ -20,7 +20,7 @@ Public Class ConfDownaloader
             Status.Text = "Connectivité internet inexistante"
         End Try
     End Sub
-    Private Sub CL_PRog(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs) Handles WebCL.DownloadProgressChanged
+    Private Sub CL_Prog(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs) Handles WebCL.DownloadProgressChanged
         ProgressBaW.Value = e.ProgressPercentage
         Status.Text = Math.Round(e.ProgressPercentage) & " %"
     End Sub
@@ -137,7 +137,7 @@ Public Class ConfDownaloader
         End If
     End Sub
 
-    Private Sub ConfDownaloader_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ConfDownloader_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         QuitterBtn.Text = "Quitter"
         IdentifiantText.Select()
         Status.Text = "Prêt..."
