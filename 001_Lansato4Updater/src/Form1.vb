@@ -13,8 +13,7 @@ Public Class Form1
     Private Declare Function GetSystemDirectory Lib "kernel32" Alias "GetSystemDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Long) As Long
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim verfile As String = FileVersionInfo.GetVersionInfo(Application.StartupPath & "\Lansato 5.exe").FileVersion
-        verinst.Text = verfile
+        verinst.Text = FileVersionInfo.GetVersionInfo(Application.StartupPath & "\Lansato 5.exe").FileVersion
 
 
         Dim WC As New WebClient
@@ -29,12 +28,12 @@ Public Class Form1
             ' Compared part by part as numbers, so 1.10 is newer than 1.9.
             Dim dispo As New Version(verdispo.Text), inst As New Version(verinst.Text)
             If dispo > inst Then
-                Status.text = "Vous pouvez installer la mise à jour..."
+                Status.Text = "Vous pouvez installer la mise à jour..."
             ElseIf dispo = inst Then
-                Status.text = "Priletra est à jour!"
+                Status.Text = "Priletra est à jour!"
                 If IsRunning("priletra_inst_fr") Then Application.Exit()
             ElseIf dispo < inst Then
-                Status.text = "Votre version est supérieure... Vous semblez jouir de certains privilèges!"
+                Status.Text = "Votre version est supérieure... Vous semblez jouir de certains privilèges!"
             End If
         Else
             Status.Text = "Problème critique / Pas d'internet..."
@@ -48,7 +47,7 @@ Public Class Form1
             MsgBox("Vous devez d'abord fermer Priletra")
         Else
             Quit.Enabled = False
-            install.enabled = False
+            install.Enabled = False
             File.Delete(Application.StartupPath & "\update.zip")
             Dim DownloadFile As New Uri("http://support.exemplar.example/upd/lansato5/update.zip")
             DownloadClient.DownloadFileAsync(DownloadFile, Application.StartupPath & "\update.zip")
@@ -85,7 +84,7 @@ Public Class Form1
 
             ' ActiveX
             Quit.Enabled = False
-            install.enabled = False
+            install.Enabled = False
             File.Delete(Application.StartupPath & "\activex.zip")
             Dim DownloadFile As New Uri("http://support.exemplar.example/upd/lansato5/activex.zip")
             DownloadClient.DownloadFileAsync(DownloadFile, Application.StartupPath & "\activex.zip")
@@ -96,8 +95,7 @@ Public Class Form1
             FastZip.ExtractZip(Application.StartupPath & "\\activex.zip", If(Environment.SystemDirectory = "", CurDir(), Environment.SystemDirectory), "")
             File.Delete(Application.StartupPath & "\activex.zip")
             Status.Text = "Mise à jour terminée!"
-            Dim verfile As String = FileVersionInfo.GetVersionInfo(Application.StartupPath & "\Lansato 5.exe").FileVersion
-            verinst.Text = verfile
+            verinst.Text = FileVersionInfo.GetVersionInfo(Application.StartupPath & "\Lansato 5.exe").FileVersion
             Quit.Enabled = True
             Etape = 1
         End If
@@ -110,11 +108,10 @@ Public Class Form1
     End Sub
 
     Function IsRunning(ByVal ProcessName As String)
-        Dim p() As Process, n As Integer, p2 As Process
+        Dim p() As Process, n As Integer
         p = Process.GetProcesses
         For n = 0 To p.Length - 1
-            p2 = p(n)
-            If p2.ProcessName = ProcessName Then IsRunning = True
+            If p(n).ProcessName = ProcessName Then IsRunning = True
         Next n
     End Function
 

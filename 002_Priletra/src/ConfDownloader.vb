@@ -113,8 +113,7 @@ Public Class ConfDownloader
         CloseTimer.Start()
     End Sub
     Private Function GetFileSize(ByVal MyFilePath As String) As Long
-        Dim myFile As New System.IO.FileInfo(MyFilePath)
-        Return myFile.Length
+        Return New System.IO.FileInfo(MyFilePath).Length
     End Function
 
     Private Function StaysInConfsFolder(ByVal ConfName As String) As Boolean

@@ -57,7 +57,7 @@ Partial Public Class Form1
             Me.Height = ((Me.Width - MainTableLayoutPanel.ColumnStyles.Item(1).Width) / 1.75) + 27
         End If
 
-        RatioLock_Btn.Visible = If(Me.WindowState = FormWindowState.Normal, True, False)
+        RatioLock_Btn.Visible = Me.WindowState = FormWindowState.Normal
 
         If Flipped = True Then
             AxisContainer.BorderStyle = BorderStyle.FixedSingle

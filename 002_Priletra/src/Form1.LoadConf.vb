@@ -131,8 +131,7 @@ Partial Public Class Form1
     Function WriteConf(Section As String, Cle As String, Valeur As String, File As String) As Boolean
         ' The API result is converted to Boolean, so any nonzero result counts as a successful
         ' write.
-        Dim ret As Boolean = WritePrivateProfileString(Section, Cle, Valeur, File)
-        Return ret
+        Return WritePrivateProfileString(Section, Cle, Valeur, File)
     End Function
 #End Region
 

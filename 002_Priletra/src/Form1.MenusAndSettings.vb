@@ -294,7 +294,6 @@ Partial Public Class Form1
     ''' lighting off, both flags stay False.
     ''' </summary>
     Public Function ShouldCutLight() As Boolean
-        Dim HourOk As Boolean
         Dim TooEarly As Boolean
         Dim TooLate As Boolean
         If CBool(LoadReg("EclairageAuto", True)) Then
@@ -315,12 +314,7 @@ Partial Public Class Form1
                 TooLate = True
             End If
         End If
-        If TooLate And TooEarly Then
-            HourOk = True
-        Else
-            HourOk = False
-        End If
-        Return HourOk
+        Return TooLate And TooEarly
     End Function
     Private Sub EclairageAutoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EclairageAutoToolStripMenuItem.Click
         SaveReg("EclairageAuto", StateInverter(CBool(LoadReg("EclairageAuto", True))))
@@ -496,7 +490,6 @@ Partial Public Class Form1
 
     Public Sub PopulateIdentifiant() Handles Search.TextChanged
         IdentifiantList.Items.Clear()
-        Dim I As Integer
         For Each ConfFile As String In My.Computer.FileSystem.GetFiles(Application.StartupPath & "\Confs")
             ConfFile = My.Computer.FileSystem.GetName(ConfFile)
             Dim LastPointLocation As Integer = ConfFile.LastIndexOf(".")
@@ -508,7 +501,6 @@ Partial Public Class Form1
                 End If
 
             End If
-            I = I + 1
         Next
     End Sub
 

@@ -4,8 +4,6 @@ Imports Microsoft.Win32
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-
     Private Sub DiagnosticsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DiagnosticsToolStripMenuItem.Click
         ' Modal, so this handler waits until the diagnostics dialog closes.
         My.Forms.Diagnostic.ShowDialog()

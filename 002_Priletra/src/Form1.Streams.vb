@@ -22,7 +22,6 @@ Partial Public Class Form1
         Dim g As Graphics = Graphics.FromImage(bmp)
         g.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
         g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
-        Dim tbr As Brush
         If Dispo Then
             ' Type is matched without regard to case. An unlisted type draws no base image and no
             ' number, only the badge, the overlay and the label. The number's offset differs per
@@ -104,9 +103,8 @@ Partial Public Class Form1
         If Connected Then
             g.DrawImage(My.Resources.redcross, 0, 0, 73, 60)
         End If
-        tbr = Brushes.Black
         ' Right-to-left layout pushes the label against the right edge of the 69-pixel box.
-        g.DrawString(text.ToUpper, New Font("Courrier New", 6.75, FontStyle.Bold, GraphicsUnit.Point), tbr, New Rectangle(0, 50, 69, 10), _
+        g.DrawString(text.ToUpper, New Font("Courrier New", 6.75, FontStyle.Bold, GraphicsUnit.Point), Brushes.Black, New Rectangle(0, 50, 69, 10), _
         New StringFormat(StringFormatFlags.DirectionRightToLeft))
         ' Only the Graphics is released here. The bitmap passes to the caller, who owns it.
         g.Dispose()
@@ -120,26 +118,25 @@ Partial Public Class Form1
     ''' </summary>
     Public Function QualityCalc(ByVal DebitUpload As Integer) As Integer
         Dim quality As Integer = 0
-        Dim deb As Integer = DebitUpload
 
-        If deb >= 0 AndAlso deb <= 63 Then
+        If DebitUpload >= 0 AndAlso DebitUpload <= 63 Then
             quality = 95
 
-        ElseIf deb >= 64 AndAlso deb <= 127 Then
+        ElseIf DebitUpload >= 64 AndAlso DebitUpload <= 127 Then
             quality = 90
 
-        ElseIf deb >= 128 AndAlso deb <= 255 Then
+        ElseIf DebitUpload >= 128 AndAlso DebitUpload <= 255 Then
             quality = 70
 
-        ElseIf deb >= 256 AndAlso deb <= 511 Then
+        ElseIf DebitUpload >= 256 AndAlso DebitUpload <= 511 Then
             quality = 60
 
-        ElseIf deb >= 512 AndAlso deb <= 1023 Then
+        ElseIf DebitUpload >= 512 AndAlso DebitUpload <= 1023 Then
             quality = 50
-        ElseIf deb >= 1024 AndAlso deb <= 3071 Then
+        ElseIf DebitUpload >= 1024 AndAlso DebitUpload <= 3071 Then
             quality = 10
 
-        ElseIf deb >= 3072 AndAlso deb <= 1000000000 Then
+        ElseIf DebitUpload >= 3072 AndAlso DebitUpload <= 1000000000 Then
             quality = 0
 
         End If
@@ -418,10 +415,10 @@ Partial Public Class Form1
 
     Public Sub SetCurrentColorFromBorder()
 
-        ' A registry DWORD comes back as a signed Int32, so going through its decimal text and
-        ' back to Int32 keeps the same ARGB bits even when the value is negative.
+        ' A registry DWORD comes back as a signed Int32, so its value keeps the same ARGB bits
+        ' even when it is negative.
         Dim mycolor As Long = If(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\DWM", "ColorizationColor", "00000000"), "00000000").ToString()
-        Dim currentColor As Color = Color.FromArgb(Convert.ToInt32(CStr(mycolor), 10))
+        Dim currentColor As Color = Color.FromArgb(CInt(mycolor))
         ' Rebuilt from R, G and B only, which makes the colour fully opaque. The accent value
         ' carries its own alpha byte, and a form's BackColor does not accept a translucent colour.
         BackColor = Color.FromArgb(currentColor.R, currentColor.G, currentColor.B)

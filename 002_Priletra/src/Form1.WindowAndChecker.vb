@@ -140,7 +140,6 @@ Partial Public Class Form1
 
         Else
             MaximizeButton.Image = My.Resources.max_btn
-            Dim m As FormWindowState = WindowState
             ' Restores the controller column. The minimum width grows from 578 to 833 while it is
             ' shown.
             MainTableLayoutPanel.ColumnStyles(1).Width = 255
@@ -286,8 +285,7 @@ Partial Public Class Form1
             For i As Integer = 0 To macAddrLen - 1
                 macAddrStr(i) = macAddr(i).ToString("x2")
             Next
-            Dim macAdressnew = String.Join("", macAddrStr).ToUpper
-            Return (macAdressnew = Mac)
+            Return String.Join("", macAddrStr).ToUpper = Mac
         Catch ex As Exception
         End Try
 
@@ -320,9 +318,8 @@ Partial Public Class Form1
         Dim s As New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
         Try
             Dim result As IAsyncResult = s.BeginConnect(Addr, Port, Nothing, Nothing)
-            Dim success As Boolean = result.AsyncWaitHandle.WaitOne(TimeOut, True)
-            Dim con As Boolean = s.Connected
-            Return con
+            result.AsyncWaitHandle.WaitOne(TimeOut, True)
+            Return s.Connected
         Catch ex As Exception
             Return False
         Finally
