@@ -52,7 +52,7 @@ Public Class ConfTests
         Dim d = Download("alice", "secret", "Site_Nord.in5 Téléchargé!")
         Assert.True(File.Exists(Path.Combine(Confs, "Site_Nord.in5")))
         Assert.False(File.Exists(Path.Combine(Confs, "NewConf.in5")))
-        Assert.Equal(100, Run(Function() d.ProgressBaW.Value))
+        Assert.Equal(100, Run(Function() d.DownloadProgress.Value))
         ' Closed, the downloader hands back to the console: the folder watcher has listed the new
         ' conf, which is selected and its licence refused.
         Post(Sub() d.QuitterBtn.PerformClick())

@@ -29,7 +29,7 @@ Partial Class ConfDownloader
         Me.PassText = New System.Windows.Forms.TextBox()
         Me.CheckBox1 = New System.Windows.Forms.CheckBox()
         Me.OK_Button = New System.Windows.Forms.Button()
-        Me.ProgressBaW = New System.Windows.Forms.ProgressBar()
+        Me.DownloadProgress = New System.Windows.Forms.ProgressBar()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.Status = New System.Windows.Forms.ToolStripStatusLabel()
         Me.QuitterBtn = New System.Windows.Forms.Button()
@@ -90,12 +90,12 @@ Partial Class ConfDownloader
         Me.OK_Button.TabIndex = 3
         Me.OK_Button.Text = "Go!"
         '
-        'ProgressBaW
+        'DownloadProgress
         '
-        Me.ProgressBaW.Location = New System.Drawing.Point(10, 81)
-        Me.ProgressBaW.Name = "ProgressBaW"
-        Me.ProgressBaW.Size = New System.Drawing.Size(130, 23)
-        Me.ProgressBaW.TabIndex = 4
+        Me.DownloadProgress.Location = New System.Drawing.Point(10, 81)
+        Me.DownloadProgress.Name = "DownloadProgress"
+        Me.DownloadProgress.Size = New System.Drawing.Size(130, 23)
+        Me.DownloadProgress.TabIndex = 4
         '
         'StatusStrip1
         '
@@ -132,7 +132,7 @@ Partial Class ConfDownloader
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(294, 134)
         Me.Controls.Add(Me.StatusStrip1)
-        Me.Controls.Add(Me.ProgressBaW)
+        Me.Controls.Add(Me.DownloadProgress)
         Me.Controls.Add(Me.QuitterBtn)
         Me.Controls.Add(Me.OK_Button)
         Me.Controls.Add(Me.CheckBox1)
@@ -159,7 +159,7 @@ Partial Class ConfDownloader
     Friend WithEvents PassText As System.Windows.Forms.TextBox
     Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
     Friend WithEvents OK_Button As System.Windows.Forms.Button
-    Friend WithEvents ProgressBaW As System.Windows.Forms.ProgressBar
+    Friend WithEvents DownloadProgress As System.Windows.Forms.ProgressBar
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents Status As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents QuitterBtn As System.Windows.Forms.Button

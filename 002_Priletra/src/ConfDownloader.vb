@@ -21,7 +21,7 @@ Public Class ConfDownloader
         End Try
     End Sub
     Private Sub CL_Prog(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs) Handles WebCL.DownloadProgressChanged
-        ProgressBaW.Value = e.ProgressPercentage
+        DownloadProgress.Value = e.ProgressPercentage
         Status.Text = Math.Round(e.ProgressPercentage) & " %"
     End Sub
 
@@ -140,7 +140,7 @@ Public Class ConfDownloader
         QuitterBtn.Text = "Quitter"
         IdentifiantText.Select()
         Status.Text = "Prêt..."
-        ProgressBaW.Value = 0
+        DownloadProgress.Value = 0
         CheckBox1.Checked = True
         If Form1.UpdateMode = True Then
             CheckBox1.Visible = False

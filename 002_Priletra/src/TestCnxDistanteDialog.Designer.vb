@@ -23,7 +23,7 @@ Partial Class TestCnxDistanteDialog
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.OK_Button = New System.Windows.Forms.Button()
-        Me.WbBrowZ = New System.Windows.Forms.WebBrowser()
+        Me.TestBrowser = New System.Windows.Forms.WebBrowser()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.SuspendLayout()
         '
@@ -36,15 +36,15 @@ Partial Class TestCnxDistanteDialog
         Me.OK_Button.TabIndex = 0
         Me.OK_Button.Text = "Fermer"
         '
-        'WbBrowZ
+        'TestBrowser
         '
-        Me.WbBrowZ.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.WbBrowZ.Location = New System.Drawing.Point(0, 0)
-        Me.WbBrowZ.MinimumSize = New System.Drawing.Size(20, 20)
-        Me.WbBrowZ.Name = "WbBrowZ"
-        Me.WbBrowZ.ScrollBarsEnabled = False
-        Me.WbBrowZ.Size = New System.Drawing.Size(405, 180)
-        Me.WbBrowZ.TabIndex = 1
+        Me.TestBrowser.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TestBrowser.Location = New System.Drawing.Point(0, 0)
+        Me.TestBrowser.MinimumSize = New System.Drawing.Size(20, 20)
+        Me.TestBrowser.Name = "TestBrowser"
+        Me.TestBrowser.ScrollBarsEnabled = False
+        Me.TestBrowser.Size = New System.Drawing.Size(405, 180)
+        Me.TestBrowser.TabIndex = 1
         '
         'Label1
         '
@@ -64,7 +64,7 @@ Partial Class TestCnxDistanteDialog
         Me.ClientSize = New System.Drawing.Size(405, 180)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.OK_Button)
-        Me.Controls.Add(Me.WbBrowZ)
+        Me.Controls.Add(Me.TestBrowser)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
@@ -77,7 +77,7 @@ Partial Class TestCnxDistanteDialog
 
     End Sub
     Friend WithEvents OK_Button As System.Windows.Forms.Button
-    Friend WithEvents WbBrowZ As System.Windows.Forms.WebBrowser
+    Friend WithEvents TestBrowser As System.Windows.Forms.WebBrowser
     Friend WithEvents Label1 As System.Windows.Forms.Label
 
 End Class

@@ -8,19 +8,19 @@ Public Class TestCnxDistanteDialog
     Private Sub TestCnxDistanteDialog_Load() Handles MyBase.Load
         Label1.Show()
         ' The browser stays hidden behind the waiting label until Navigated fires.
-        WbBrowZ.Visible = False
+        TestBrowser.Visible = False
         Me.Text = "Test connexion distante " & Form1.Nom(Form1.ContextMenuCamNr)
         ' If the browser already holds this same test URL, the page is reloaded and the Navigate
         ' below is skipped.
-        If WbBrowZ.Url = New Uri("http://www.camtest.example/support/testserv/testserv5.php?webport=" & Form1.WebPort(Form1.ContextMenuCamNr) & "&serialport=" & Form1.SerialPort(Form1.ContextMenuCamNr) & "&rtpport=" & Form1.RtpPort(Form1.ContextMenuCamNr) & "&dyndns=" & Form1.Dns(Form1.ContextMenuCamNr)) Then
-            WbBrowZ.Refresh()
+        If TestBrowser.Url = New Uri("http://www.camtest.example/support/testserv/testserv5.php?webport=" & Form1.WebPort(Form1.ContextMenuCamNr) & "&serialport=" & Form1.SerialPort(Form1.ContextMenuCamNr) & "&rtpport=" & Form1.RtpPort(Form1.ContextMenuCamNr) & "&dyndns=" & Form1.Dns(Form1.ContextMenuCamNr)) Then
+            TestBrowser.Refresh()
             Exit Sub
         End If
-        WbBrowZ.Navigate("http://www.camtest.example/support/testserv/testserv5.php?webport=" & Form1.WebPort(Form1.ContextMenuCamNr) & "&serialport=" & Form1.SerialPort(Form1.ContextMenuCamNr) & "&rtpport=" & Form1.RtpPort(Form1.ContextMenuCamNr) & "&dyndns=" & Form1.Dns(Form1.ContextMenuCamNr))
+        TestBrowser.Navigate("http://www.camtest.example/support/testserv/testserv5.php?webport=" & Form1.WebPort(Form1.ContextMenuCamNr) & "&serialport=" & Form1.SerialPort(Form1.ContextMenuCamNr) & "&rtpport=" & Form1.RtpPort(Form1.ContextMenuCamNr) & "&dyndns=" & Form1.Dns(Form1.ContextMenuCamNr))
     End Sub
 
-    Private Sub WbBrowZ_Navigated() Handles WbBrowZ.Navigated
+    Private Sub TestBrowser_Navigated() Handles TestBrowser.Navigated
         Label1.Hide()
-        WbBrowZ.Show()
+        TestBrowser.Show()
     End Sub
 End Class
